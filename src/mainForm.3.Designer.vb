@@ -1,0 +1,52 @@
+Partial Class mainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label3_2 As System.Windows.Forms.Label
+    Friend WithEvents closeAll_Button As System.Windows.Forms.Button
+    Friend WithEvents phaseMargin_Button As System.Windows.Forms.Button
+    Friend WithEvents openLoop_Button As System.Windows.Forms.Button
+    Friend WithEvents closedLoop_Button As System.Windows.Forms.Button
+    Friend WithEvents refFreq_TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents HzLabel_2 As System.Windows.Forms.Label
+    Friend WithEvents pFDFreq_TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents HzLabel_1 As System.Windows.Forms.Label
+    Friend WithEvents HzLabel_3 As System.Windows.Forms.Label
+    Friend WithEvents vCOFreq_TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents HzLabel_4 As System.Windows.Forms.Label
+    Friend WithEvents outFreq_TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents m_TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents p_TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents n_TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents r_TextBox As System.Windows.Forms.TextBox
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportGraphToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PageSetupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfigurationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GraphToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FilterTransferToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NoiseTransferToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ClosedLoopToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenLoopToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PhaseMarginToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpContentToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents PrintDialog As System.Windows.Forms.PrintDialog
+    Friend WithEvents vCOFreq_Label As System.Windows.Forms.Label
+    Friend WithEvents mainWindow_ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents UltraResGraph_CheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents hS_CheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents emphasizeGraphPoints_CheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents filterTransfer_Button As System.Windows.Forms.Button
+End Class
