@@ -477,7 +477,7 @@ Err_val2:
         ' "4700" becomes "4700.0E0" and "1E-05" becomes "1.0E-05".
         If idxP = 0 Then 'do we have a dot "." in numStr
             'no dot in numStr
-            idxE = InStr(idxP + 1, numStr, "E") 'do we have E - exponent - in numStr
+            idxE = InStr(CInt(idxP + 1), numStr, "E") 'do we have E - exponent - in numStr
 
             If idxE = 0 Then 'no exponent in numStr
                 numStr = numStr & ".0E0"
@@ -492,7 +492,7 @@ Err_val2:
         End If
 
         idxP = InStr(1, numStr, ".")
-        idxE = InStr(idxP + 1, numStr, "E")
+        idxE = InStr(CInt(idxP + 1), numStr, "E")
         ' rest counts the "E" and the exponent digits. For "4700.0E0", idxE is 7 and rest is 2, so
         ' power is "0" and numVal is 4700.
         rest = Len(numStr) - idxE + 1 'rest is the power of s expressed in E
@@ -586,10 +586,10 @@ Err_DispDCV_w_pow3:
 
         PrintLine(1, gGraphArrayY_Heading(x))
 
-        ' Each row holds the X value of trace 0 only, then the Y values in the same order and
-        ' count as the header, so the columns line up.
+        ' Each row holds the X value of the curve last graphed, then the Y values in the same
+        ' order and count as the header, so the columns line up.
         For a As Long = 0 To gGraphArrayMaxIndex - 1
-            Print(1, gGraphArrayX(a, 0) & ",")
+            Print(1, gGraphArrayX(a, functionCurveNo) & ",")
             For x = 0 To gGraphArrayMaxSignalIndex - 1
                 Print(1, gGraphArrayY(a, x) & ",")
             Next x

@@ -159,8 +159,9 @@ Module MathFunctions
                 'determine the graph variables
                 Select Case graphIndex
 
-                    ' Only indexes 0, 1, 2, 3 and 9 fill Y data, and index 3 fills columns 3 to 8
-                    ' in one sweep. Any other index leaves Y untouched while X is still written.
+                    ' Only indexes 0, 1, 2, 3 and 9 fill Y data, and index 3 fills columns 3 to 8,
+                    ' X and Y, in one sweep. Any other index leaves Y untouched while X is still
+                    ' written.
                     Case 0
                         ' Stored as a plain magnitude ratio, not in dB.
                         gGraphArrayY(Int_, 0) = ComplexFunctions.imabs(hs)
@@ -173,6 +174,9 @@ Module MathFunctions
                         ' gives -134.6°, plotted as 45.4°.
                         gGraphArrayY(Int_, 2) = 180.0# + 57.29577951308238 * ComplexFunctions.imarg(t_) 'in radiants
                     Case 3
+                        For k As Integer = 4 To 8
+                            gGraphArrayX(Int_, k) = gGraphArrayX(Int_, 3)
+                        Next
                         gGraphArrayY(Int_, 3) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(N_E))
                         gGraphArrayY(Int_, 4) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(z0))
                         gGraphArrayY(Int_, 5) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(t_1))
@@ -1183,7 +1187,11 @@ hell:
         If resistorValue <= smallerValues_R(0) Then
             adjustResistorToStandardValue = smallerValues_R(0)
         ElseIf resistorValue <= standardValues_R(0) Then
-            For i = 0 To 95
+            ' Above the last entry, 9.76, the nearer of it and 10 is taken.
+            If resistorValue > smallerValues_R(95) Then
+                adjustResistorToStandardValue = If(resistorValue - smallerValues_R(95) <= standardValues_R(0) - resistorValue, smallerValues_R(95), standardValues_R(0))
+            End If
+            For i = 0 To 94
                 If resistorValue > smallerValues_R(i) And _
                     resistorValue <= smallerValues_R(i + 1) Then
                     If ((resistorValue - smallerValues_R(i)) <= _
@@ -1214,16 +1222,21 @@ hell:
                         ' L = 2, and the chosen mantissa is multiplied by 100.
                         resistorValue = resistorValue / 10
                         L = L + 1
-                    Loop Until resistorValue <= 99
+                    Loop Until resistorValue < 100
 
                 End If
 
-                ' Mantissas above 97.6 are clamped to 97.6 before the table search.
+                ' Mantissas above 97.6 go to the nearer of 97.6 and 100, the next decade's 10.
                 If resistorValue > 97.6 Then
-                    resistorValue = 97.6
+                    If resistorValue - 97.6 <= 100 - resistorValue Then
+                        resistorValue = 97.6
+                    Else
+                        resistorValue = 10
+                        L = L + 1
+                    End If
                 End If
                 For i = 0 To 94
-                    If resistorValue > standardValues_R(i) And _
+                    If resistorValue >= standardValues_R(i) And _
                         resistorValue <= standardValues_R(i + 1) Then
 
                         If ((resistorValue - standardValues_R(i)) <= _
@@ -1247,8 +1260,11 @@ hell:
                 Next
             End If
             If resistorValue > 1000000 Then
-                If resistorValue <= 105000 Then
+                If resistorValue <= 1050000 Then
                     adjustResistorToStandardValue = 1000000
+                    Exit Function
+                ElseIf resistorValue <= biggerValues_R(0) Then
+                    adjustResistorToStandardValue = biggerValues_R(0)
                     Exit Function
                 End If
                 For i = 0 To 6

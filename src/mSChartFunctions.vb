@@ -365,6 +365,84 @@ ErrHandler:
         Call UnHandledError(itemp)
     End Sub
     ''' <summary>
+    ''' Opens the next chart window at myCharts(mSChartCounter) with every shown curve, its stored
+    ''' background and the imported third curve. Windows closed one by one leave gaps in
+    ''' myCharts, so the open ones move to the front first and the next slot is free.
+    ''' </summary>
+    Public Sub mSChart(ByVal scaleTypeX As String, ByVal scaleTypeY As String, ByVal unit As String, ByVal title As String)
+        On Error GoTo ErrHandler
+        Dim I As Integer
+        Dim K As Integer = 0
+
+        For I = 0 To 19
+            If myCharts(I) IsNot Nothing AndAlso Not myCharts(I).IsDisposed Then
+                myCharts(K) = myCharts(I)
+                myCharts(K).chartWindowIndex = K
+                K = K + 1
+            End If
+        Next I
+        For I = K To 19
+            myCharts(I) = Nothing
+        Next I
+
+        mSChartCounter = mSChartCounter + 1
+        myCharts(mSChartCounter) = New mSChartForm
+        With myCharts(mSChartCounter)
+            .chartWindowIndex = mSChartCounter
+            .scaleX = scaleTypeX
+            .scaleY = scaleTypeY
+            .graphIndex = functionCurveNo
+            ' The sweep limits stay fixed while a window is open; FormClosed enables them again.
+            mainForm.GraphLimitsToolStripMenuItem.Enabled = False
+
+            mSChartMinMax()
+            SetX_Axis(mSChart_MinX, mSChart_MaxX, scaleTypeX, 10)
+            SetY_Axis(mSChart_MinY, mSChart_MaxY, scaleTypeY, 10)
+
+            ' Legend rows come first: ticking their check boxes enables the series they name.
+            initializeLegend(True, mSChartCounter, functionCurveNo)
+            If Not thisIsTheFirstChart(functionCurveNo) Then initializeLegend(False, mSChartCounter, functionCurveNo)
+
+            ' Series I holds curve I, series 10 + I its background once one was saved.
+            For I = 0 To gGraphArrayMaxSignalIndex
+                .mSChart.Series(I).Enabled = gGraphArrayShow(I)
+                .mSChart.Series(10 + I).Enabled = False
+                If gGraphArrayShow(I) Then
+                    For K = 0 To gGraphArrayMaxIndex
+                        .mSChart.Series(I).Points.AddXY(gGraphArrayX(K, I), gGraphArrayY(K, I))
+                    Next K
+                    If Not thisIsTheFirstChart(I) Then
+                        For K = 0 To gGraphArrayMaxIndex
+                            .mSChart.Series(10 + I).Points.AddXY(gGraphArrayX_Prev(K, I), gGraphArrayY_Prev(K, I))
+                        Next K
+                        .mSChart.Series(10 + I).Enabled = previosChartStoredInMemory(I)
+                    End If
+                End If
+            Next I
+
+            ' Series 20 is the imported third curve.
+            .mSChart.Series(20).Enabled = False
+            If mainForm.thirtGraph_CheckBox.Checked Then
+                For K = 0 To thirdGraph_lenght - 1
+                    .mSChart.Series(20).Points.AddXY(thirdGraph_X(K), thirdGraph_Y(K))
+                Next K
+                .curve3_CheckBox.Visible = True
+                .mSChart.Series(20).Enabled = True
+                .curve3_CheckBox.Checked = True
+            End If
+
+            .min_TextBox.Text = mSChart_MinY
+            .max_TextBox.Text = mSChart_MaxY
+            .mSChart.Titles(0).Text = title
+            .mSChart.ChartAreas("ChartArea").AxisX.Title = gGraphArrayX_Heading(functionCurveNo)
+            .mSChart.ChartAreas("ChartArea").AxisY.Title = unit
+            .Show()
+        End With
+        Exit Sub
+ErrHandler:
+        Call UnHandledError("mSChart")
+    End Sub
+    ''' <summary>
     ''' Marks every curve hidden. mSChartMinMax needs at least one curve shown again before it is
     ''' called.
     ''' </summary>

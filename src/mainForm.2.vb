@@ -33,11 +33,11 @@ Partial Public Class mainForm
             gstrFullFileName = My.Application.Info.DirectoryPath & "\CDCE72010_init.tps"
             OpenFile()
             program_Initialized = True
-            ' Derived frequencies: PFD input is reference/R, PFD is VCO/N, output is VCO/M; a 100
-            ' MHz reference with R of 4 gives 25 MHz.
+            ' Derived frequencies: PFD input is reference/R, PFD is VCO/(N*P), output is VCO/(P*M),
+            ' as in the frequency handlers; a 100 MHz reference with R of 4 gives 25 MHz.
             pFDInFreq_TextBox.Text = DisplaySingle(4, (val2(refFreq_TextBox.Text) / Val(r_TextBox.Text)))
-            pFDFreq_TextBox.Text = DisplaySingle(4, (val2(vCOFreq_TextBox.Text) / Val(n_TextBox.Text)))
-            outFreq_TextBox.Text = DisplaySingle(4, val2(vCOFreq_TextBox.Text) / Val(m_TextBox.Text))
+            pFDFreq_TextBox.Text = DisplaySingle(4, (val2(vCOFreq_TextBox.Text) / Val(n_TextBox.Text) / Val(p_TextBox.Text)))
+            outFreq_TextBox.Text = DisplaySingle(4, val2(vCOFreq_TextBox.Text) / Val(p_TextBox.Text) / Val(m_TextBox.Text))
 
             ' Loading the defaults is not a user edit, so the flag is cleared after OpenFile.
             gbModified = False

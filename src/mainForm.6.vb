@@ -74,7 +74,7 @@ Partial Public Class mainForm
         If gAo <= 0 Then
             Cat(ErrorMsg, "Ao Gain is Invalid")
         End If
-        If Initialization.val2(current_cp_string) + Initialization.val2(current_cp_string) * Initialization.val2(current_cp_string) / 100 <= 0 Then
+        If Initialization.val2(current_cp_string) + Initialization.val2(current_cp_string) * Initialization.val2(currentCPMargin_TextBox.Text) / 100 <= 0 Then
             Cat(ErrorMsg, "CP Current is Invalid")
             currentCP_ComboBox.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 0, 0))
         End If

@@ -66,12 +66,12 @@ Public Class saveINICurveForm
 
         ' The extra one counts the first point, added before the loop.
         thirdGraph_lenght = Val(Me.pointsSave_TextBox.Text) + 1
-        thirdGraph_X.Add(mSChartFunctions.myCharts(mSChartFunctions.mSChartCounter).mSChart.Series(functionNo).Points(0).XValue)
-        thirdGraph_Y.Add(mSChartFunctions.myCharts(mSChartFunctions.mSChartCounter).mSChart.Series(functionNo).Points(0).YValues(0))
+        thirdGraph_X.Add(mSChartFunctions.myCharts(Me.INI_ChartIndex).mSChart.Series(functionNo).Points(0).XValue)
+        thirdGraph_Y.Add(mSChartFunctions.myCharts(Me.INI_ChartIndex).mSChart.Series(functionNo).Points(0).YValues(0))
         Dim i As Integer
         For i = 1 To Val(Me.pointsSave_TextBox.Text)
-            thirdGraph_X.Add(mSChartFunctions.myCharts(mSChartFunctions.mSChartCounter).mSChart.Series(functionNo).Points(Math.Round(inc * i) - 1).XValue)
-            thirdGraph_Y.Add(mSChartFunctions.myCharts(mSChartFunctions.mSChartCounter).mSChart.Series(functionNo).Points(Math.Round(inc * i) - 1).YValues(0))
+            thirdGraph_X.Add(mSChartFunctions.myCharts(Me.INI_ChartIndex).mSChart.Series(functionNo).Points(Math.Round(inc * i) - 1).XValue)
+            thirdGraph_Y.Add(mSChartFunctions.myCharts(Me.INI_ChartIndex).mSChart.Series(functionNo).Points(Math.Round(inc * i) - 1).YValues(0))
         Next
         mainForm.thirtGraph_CheckBox.Checked = True
         ' Only visible charts among the 20 slots get the trace. Hidden ones keep their old
