@@ -145,6 +145,16 @@ Public Module Ui
     End Function
 
     ''' <summary>
+    ''' Presses and releases the left mouse button at x, y in control, as a click does.
+    ''' </summary>
+    Public Sub ClickAt(ByVal control As Control, ByVal x As Integer, ByVal y As Integer)
+        Dim press = New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
+        For Each handler In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {press})
+        Next
+    End Sub
+
+    ''' <summary>
     ''' The chart windows that are open, oldest first.
     ''' </summary>
     Public Function OpenCharts() As List(Of mSChartForm)
