@@ -31,8 +31,11 @@ Public Module Ui
                 timer.Start()
                 Try
                     Messages.Clear()
-                    ' As in a new process: the designer's check box handler reads this flag.
+                    ' As in a new process: the designer's check box handler reads this flag, and no
+                    ' curve has been computed.
                     gbCalculateSuccess = False
+                    Array.Clear(gGraphArrayX, 0, gGraphArrayX.Length)
+                    Array.Clear(gGraphArrayY, 0, gGraphArrayY.Length)
                     form = GarleTec.My.MyProject.Forms.mainForm
                     ' The test host's own arguments reach Command(), and opening them as a design
                     ' file fails with a message box, answered like any other.
