@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Asks for one number. OK writes it, read with val2 as the main form reads its fields, to the
-''' global that the label names; Cancel changes nothing.
+''' global that the label names; Cancel, whose DialogResult closes the dialog, changes nothing.
 ''' </summary>
 Public Class ConfigurationFrame
 
@@ -13,10 +13,6 @@ Public Class ConfigurationFrame
             Case "Enter Lower graphing frequency (Hz)"
                 gFStart = val2(configurationTextBox.Text)
         End Select
-        Me.Close()
-    End Sub
-
-    Private Sub cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cancel_Button.Click
         Me.Close()
     End Sub
 
