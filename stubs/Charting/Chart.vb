@@ -71,8 +71,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 area.AxisY.Range(yLow, yHigh)
                 area.CursorX.Position = FromScreen(e.X, xLow, xHigh, plot.Left, plot.Width)
                 area.CursorY.Position = FromScreen(plot.Bottom - e.Y + plot.Top, yLow, yHigh, plot.Top, plot.Height)
-                RaiseEvent CursorPositionChanged(Me, New CursorEventArgs(area, area.AxisX, area.CursorX.Position))
-                RaiseEvent CursorPositionChanged(Me, New CursorEventArgs(area, area.AxisY, area.CursorY.Position))
+                RaiseEvent CursorPositionChanged(Me, New CursorEventArgs(area.AxisX, area.CursorX.Position))
+                RaiseEvent CursorPositionChanged(Me, New CursorEventArgs(area.AxisY, area.CursorY.Position))
                 Invalidate()
             End If
             MyBase.OnMouseDown(e)

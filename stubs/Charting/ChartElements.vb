@@ -171,12 +171,10 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     Public Class CursorEventArgs
         Inherits EventArgs
 
-        Public ReadOnly Property ChartArea As ChartArea
         Public ReadOnly Property Axis As Axis
         Public ReadOnly Property NewPosition As Double
 
-        Public Sub New(ByVal chartArea As ChartArea, ByVal axis As Axis, ByVal newPosition As Double)
-            Me.ChartArea = chartArea
+        Public Sub New(ByVal axis As Axis, ByVal newPosition As Double)
             Me.Axis = axis
             Me.NewPosition = newPosition
         End Sub
