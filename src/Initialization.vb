@@ -520,10 +520,9 @@ Err_val2:
 
         'add precision
         If MaxPrecision > 0 Then
-            ' With no dot, idxP is 0 and the first MaxPrecision characters are kept. The integer
-            ' part has at most three digits here, so a MaxPrecision of 3 or more loses nothing.
+            ' A mantissa with no dot keeps all its digits.
             idxP = InStr(1, DisplaySingle, ".")
-            DisplaySingle = Left(DisplaySingle, idxP + MaxPrecision)
+            If idxP > 0 Then DisplaySingle = Left(DisplaySingle, idxP + MaxPrecision)
         End If
 
         ' POWER_UP and POWER_DOWN are filled only at multiples of 3 up to 15, which power always

@@ -72,7 +72,8 @@ Partial Public Class mainForm
         End If
 
         ' Runs after the default file has loaded, so values from the command-line file replace the
-        ' defaults; the derived fields above are not recomputed here.
+        ' defaults; the frequency handlers refresh the derived frequencies, but the loop results
+        ' above are not recomputed here.
         If Not (Command() = "") Then
             ' Drops the first and last character of the argument, which expects the path wrapped
             ' in quotes, so "C:\My Filters\a.tps" in quotes becomes C:\My Filters\a.tps.

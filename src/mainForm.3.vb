@@ -463,6 +463,7 @@ GraphError:
 
             ' For example, with FREF 10000000 and R 2, this gives 5000000. Val returns a Double,
             ' so an empty or zero divider gives Infinity or NaN rather than an error.
+            pFDInFreq_TextBox.Text = DisplaySingle(4, val2(refFreq_TextBox.Text) / Val(r_TextBox.Text))
             pFDFreq_TextBox.Text = DisplaySingle(4, val2(refFreq_TextBox.Text) / Val(r_TextBox.Text))
             ' This is FREF*N*P/R, for example 10000000*100*1/2 = 500000000.
             vCOFreq_TextBox.Text = DisplaySingle(4, val2(refFreq_TextBox.Text) * Val(n_TextBox.Text) * Val(p_TextBox.Text) / Val(r_TextBox.Text))

@@ -13,6 +13,13 @@ Public Class FaultTests
     End Sub
 
     <Fact>
+    Public Sub DisplaySingleCutsOnlyTheDigitsAfterTheDot()
+        Assert.Equal("698", DisplaySingle(2, 698.0F))
+        Assert.Equal("150p", DisplaySingle(2, 1.5E-10F))
+        Assert.Equal("703.88", DisplaySingle(2, 703.8812F))
+    End Sub
+
+    <Fact>
     Public Sub SuggestRCsWithStandardValuesGivesStandardParts()
         Ui.Run(Sub(form)
                    ' 2 % less current puts the ideal R2 near 991 ohm, whose standard value is 1k.

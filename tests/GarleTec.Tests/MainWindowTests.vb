@@ -26,9 +26,11 @@ Public Class MainWindowTests
     <Fact>
     Public Sub FileOpenLoadsADesignAndReportsAnUnknownTag()
         Ui.Run(Sub(form)
-                   Answering(ChooseFile(DesignFile("KVCO=45M", "C1=1.5E-10")), AddressOf form.OpenToolStripMenuItem.PerformClick)
+                   Answering(ChooseFile(DesignFile("KVCO=45M", "C1=1.5E-10", "FREF=10M", "RDIVIDER=2")), AddressOf form.OpenToolStripMenuItem.PerformClick)
                    Assert.Equal("45M", form.kVCO_TextBox.Text)
                    Assert.Equal("150p", form.c1_TextBox.Text)
+                   ' PFD input is reference/R, kept by the reference handler.
+                   Assert.Equal("5M", form.pFDInFreq_TextBox.Text)
 
                    Answering(ChooseFile(DesignFile("KVCO=20M", "WRONG=1")), AddressOf form.OpenToolStripMenuItem.PerformClick)
                    Assert.Contains("File error (WRONG=1)", Messages)
