@@ -1,8 +1,9 @@
 ' Stand-in for the Chart control of System.Windows.Forms.DataVisualization.Charting: a plain
 ' replacement written from this project's callers, because Mono's own assembly is an empty shell.
 ' It paints the plot area, each enabled series as a line, the titles and the two cursor lines,
-' with no gradients or shadows. A click in the plot area moves both cursors there and raises
-' CursorPositionChanged for each axis before the control's own MouseUp.
+' with no gradients or shadows, and repaints when a series changes (ChartElements.vb). A click
+' in the plot area moves both cursors there and raises CursorPositionChanged for each axis before
+' the control's own MouseUp.
 Imports System
 Imports System.Collections.Generic
 Imports System.Collections.ObjectModel
@@ -23,7 +24,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Private Const MarginBottom As Integer = 50
 
         Public ReadOnly Property ChartAreas As New ChartAreaCollection
-        Public ReadOnly Property Series As New Collection(Of Series)
+        Public ReadOnly Property Series As SeriesCollection
         Public ReadOnly Property Titles As New Collection(Of Title)
         Public Property BackGradientStyle As GradientStyle
         Public Property BackImageTransparentColor As Color
@@ -35,6 +36,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Event CursorPositionChanged As EventHandler(Of CursorEventArgs)
 
         Public Sub New()
+            Series = New SeriesCollection(Me)
             DoubleBuffered = True
             ResizeRedraw = True
         End Sub

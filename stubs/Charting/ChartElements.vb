@@ -1,6 +1,7 @@
 ' Stand-in for the chart elements of System.Windows.Forms.DataVisualization.Charting: a plain
 ' replacement written from this project's callers, because Mono's own assembly is an empty shell.
-' It holds only the members that the project sets or reads, and stores what is set.
+' It holds only the members that the project sets or reads, and stores what is set. A series that
+' is enabled or disabled, or whose points are added or cleared, repaints the chart that holds it.
 Imports System
 Imports System.Collections.ObjectModel
 Imports System.Drawing
@@ -139,11 +140,30 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         End Sub
     End Class
 
+    ''' <summary>
+    ''' Added and cleared points repaint the chart that holds the series.
+    ''' </summary>
     Public Class DataPointCollection
         Inherits Collection(Of DataPoint)
 
+        Private ReadOnly series As Series
+
+        Friend Sub New(ByVal series As Series)
+            Me.series = series
+        End Sub
+
         Public Sub AddXY(ByVal x As Double, ByVal y As Double)
             Add(New DataPoint(x, y))
+        End Sub
+
+        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As DataPoint)
+            MyBase.InsertItem(index, item)
+            series.Repaint()
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            series.Repaint()
         End Sub
     End Class
 
@@ -156,8 +176,49 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Public Property BorderDashStyle As ChartDashStyle = ChartDashStyle.Solid
         Public Property IsVisibleInLegend As Boolean = True
         Public Property LabelBackColor As Color
-        Public Property Enabled As Boolean = True
-        Public ReadOnly Property Points As New DataPointCollection
+        Public ReadOnly Property Points As DataPointCollection
+        Friend Owner As Control
+        Private isEnabled As Boolean = True
+
+        Public Sub New()
+            Points = New DataPointCollection(Me)
+        End Sub
+
+        ''' <summary>
+        ''' Enabling or disabling the series repaints the chart that holds it.
+        ''' </summary>
+        Public Property Enabled As Boolean
+            Get
+                Return isEnabled
+            End Get
+            Set(ByVal value As Boolean)
+                isEnabled = value
+                Repaint()
+            End Set
+        End Property
+
+        Friend Sub Repaint()
+            If Owner IsNot Nothing Then Owner.Invalidate()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' The series of a chart, each told which chart holds it.
+    ''' </summary>
+    Public Class SeriesCollection
+        Inherits Collection(Of Series)
+
+        Private ReadOnly chart As Control
+
+        Friend Sub New(ByVal chart As Control)
+            Me.chart = chart
+        End Sub
+
+        Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As Series)
+            MyBase.InsertItem(index, item)
+            item.Owner = chart
+            item.Repaint()
+        End Sub
     End Class
 
     Public Class Title
