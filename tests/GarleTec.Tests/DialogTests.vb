@@ -1,5 +1,6 @@
 ''' <summary>
-''' Configuration, Graph Limits and About, each through its menu item and dialog.
+''' Configuration, Graph Limits and About, each through its menu item and dialog, and the document
+''' that Help Content opens.
 ''' </summary>
 Public Class DialogTests
 
@@ -59,6 +60,12 @@ Public Class DialogTests
                    Assert.Equal("1.0.0", version)
                    Assert.Equal(gstrMAIN_TITLE, title)
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HelpContentFindsItsDocumentBesideTheProgram()
+        Dim path = GarleTec.My.MyProject.Application.Info.DirectoryPath & "\3_Resources\HelpContent.pdf"
+        Assert.StartsWith("%PDF-", IO.File.ReadAllText(path))
     End Sub
 
     ''' <summary>
