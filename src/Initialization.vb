@@ -261,7 +261,7 @@ Module Initialization
         standardValues_R(18) = 15.4 : standardValues_R(19) = 15.8 : standardValues_R(20) = 16.2
         standardValues_R(21) = 16.5 : standardValues_R(22) = 16.9 : standardValues_R(23) = 17.4
         standardValues_R(24) = 17.8 : standardValues_R(25) = 18.2 : standardValues_R(26) = 18.7
-        standardValues_R(27) = 19.2 : standardValues_R(28) = 19.6 : standardValues_R(29) = 20
+        standardValues_R(27) = 19.1 : standardValues_R(28) = 19.6 : standardValues_R(29) = 20
         standardValues_R(30) = 20.5 : standardValues_R(31) = 21 : standardValues_R(32) = 21.5
         standardValues_R(33) = 22.1 : standardValues_R(34) = 22.6 : standardValues_R(35) = 23.2
         standardValues_R(36) = 23.7 : standardValues_R(37) = 24.3 : standardValues_R(38) = 24.9
@@ -304,8 +304,8 @@ Module Initialization
         smallerValues_R(30) = 2.05 : smallerValues_R(31) = 2.1 : smallerValues_R(32) = 2.15
         smallerValues_R(33) = 2.21 : smallerValues_R(34) = 2.26 : smallerValues_R(35) = 2.32
         smallerValues_R(36) = 2.37 : smallerValues_R(37) = 2.43 : smallerValues_R(38) = 2.49
-        smallerValues_R(39) = 2.55 : smallerValues_R(40) = 2.61 : smallerValues_R(41) = 2.74
-        smallerValues_R(42) = 2.77 : smallerValues_R(43) = 2.8 : smallerValues_R(44) = 2.87
+        smallerValues_R(39) = 2.55 : smallerValues_R(40) = 2.61 : smallerValues_R(41) = 2.67
+        smallerValues_R(42) = 2.74 : smallerValues_R(43) = 2.8 : smallerValues_R(44) = 2.87
         smallerValues_R(45) = 2.94 : smallerValues_R(46) = 3.01 : smallerValues_R(47) = 3.09
         smallerValues_R(48) = 3.16 : smallerValues_R(49) = 3.24 : smallerValues_R(50) = 3.32
         smallerValues_R(51) = 3.4 : smallerValues_R(52) = 3.48 : smallerValues_R(53) = 3.57

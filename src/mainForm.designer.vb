@@ -263,7 +263,7 @@ Partial Class mainForm
         '
         Me.c2_ComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.c2_ComboBox.FormattingEnabled = True
-        Me.c2_ComboBox.Items.AddRange(New Object() {"0.01p", "12.5p", "25.0p", "37.5p", "87.0p", "95.5p", "112.0p", "123.0p", "124.5p", "135.5p", "148.0p", "160.5p", "210.0p", "222.5p", "226.0p", "235.0p", "238.5p", "247.5p", "251.0p", "263.5p", "313.0p", "325.5p", "338.0p", "350.5p", "349.0p", "361.5p", "674.0p", "386.5p", "436.0p", "448.5p", "461.0p", "473.5p"})
+        Me.c2_ComboBox.Items.AddRange(New Object() {"0.01p", "12.5p", "25.0p", "37.5p", "87.0p", "95.5p", "112.0p", "123.0p", "124.5p", "135.5p", "148.0p", "160.5p", "210.0p", "222.5p", "226.0p", "235.0p", "238.5p", "247.5p", "251.0p", "263.5p", "313.0p", "325.5p", "338.0p", "350.5p", "349.0p", "361.5p", "374.0p", "386.5p", "436.0p", "448.5p", "461.0p", "473.5p"})
         Me.c2_ComboBox.Location = New System.Drawing.Point(11, 77)
         Me.c2_ComboBox.Name = "c2_ComboBox"
         Me.c2_ComboBox.Size = New System.Drawing.Size(10, 21)

@@ -7,7 +7,8 @@ Public Class FaultTests
     Public Sub StandardResistorIsTheNearestTableValue()
         InitNotations()
         For Each pair In {(995.0F, 1000.0F), (999.0F, 1000.0F), (1000.0F, 1000.0F), (9950.0F, 10000.0F), (10000.0F, 10000.0F),
-                          (9.8F, 9.76F), (9.9F, 10.0F), (4700.0F, 4750.0F), (1030000.0F, 1000000.0F), (1080000.0F, 1100000.0F)}
+                          (9.8F, 9.76F), (9.9F, 10.0F), (4700.0F, 4750.0F), (1030000.0F, 1000000.0F), (1080000.0F, 1100000.0F),
+                          (2.67F, 2.67F), (19100.0F, 19100.0F)}
             Assert.Equal(pair.Item2, adjustResistorToStandardValue(pair.Item1), pair.Item2 * 0.0001)
         Next
     End Sub
