@@ -753,11 +753,11 @@ hell:
 
         notEnough = False
         Cenough = False
-        ' Starting point is gamma 5, 400 µA at current list index 5, and 65°. CP_ and CP_index
+        ' Starting point is gamma 5, 400 µA at current list index 2, and 65°. CP_ and CP_index
         ' must stay in step, since only the index is written back.
         gamma_ = 5
         CP_ = 0.0004
-        CP_index = 5
+        CP_index = 2
         Pm_ = 65
 
         'step 1: design using the standard charge pump current
@@ -903,6 +903,7 @@ hell:
                                 If 0.9 * val2(mainForm.r2_ComboBox.Items(1)) < R2_temp And _
                                    R2_temp < 1.1 * val2(mainForm.r2_ComboBox.Items(mainForm.r2_ComboBox.Items.Count - 1)) And _
                                    C2_temp < 1.1 * val2(mainForm.c2_ComboBox.Items(mainForm.c2_ComboBox.Items.Count - 1)) Then
+                                    CP_index = cpIndex
                                     cpIndex = cpIndex + 1
                                 Else
                                     CP_ = val2(mainForm.currentCP_ComboBox.Items(cpIndex - 1))
@@ -1017,15 +1018,17 @@ hell:
             'choose c3 so that the third pole is at least 10 times the loop BW
             idx = 1
             order3BW = Single.MaxValue
-            ' order3BW holds the pole 1/(2π R3 C3) of the item at idx - 1, the item C3_i ends on.
-            ' For example 5 kΩ and 20 pF give about 1.59 MHz. The scan stops once that pole is
-            ' below 10 × bwFound, or after item 14.
+            ' order3BW holds the pole 1/(2π R3 C3) of the item at idx - 1. For example 5 kΩ and
+            ' 20 pF give about 1.59 MHz. The scan stops once that pole is below 10 × bwFound, or
+            ' after item 14. C3_i then steps back to the item before, the last one whose pole is
+            ' still at least 10 × bwFound, unless item 1 is already below.
             Do Until 10 * bwFound > order3BW Or idx > 14
                 order3BW = 1 / (6.28318530717958 * val2(mainForm.r3_ComboBox.Items(R3_i)) * val2(mainForm.c3_ComboBox.Items(idx)))
                 idx = idx + 1
             Loop
-            If idx = 1 Then
-                C3_i = idx
+            If 10 * bwFound > order3BW And idx > 2 Then
+                C3_i = idx - 2
+                order3BW = 1 / (6.28318530717958 * val2(mainForm.r3_ComboBox.Items(R3_i)) * val2(mainForm.c3_ComboBox.Items(C3_i)))
             Else
                 C3_i = idx - 1
             End If
