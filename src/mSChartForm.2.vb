@@ -137,8 +137,8 @@ Partial Public Class mSChartForm
 
         ' Set again only after both cursor positions are written.
         mouseInteractiton = True
-        x_TextBox.Text = gGraphArrayX(arrayIndex, graphIndex).ToString
-        y_TextBox.Text = gGraphArrayY(arrayIndex, graphIndex).ToString
+        x_TextBox.Text = If(actualCurveSelected, gGraphArrayX(arrayIndex, graphIndex), gGraphArrayX_Prev(arrayIndex, graphIndex)).ToString
+        y_TextBox.Text = If(actualCurveSelected, gGraphArrayY(arrayIndex, graphIndex), gGraphArrayY_Prev(arrayIndex, graphIndex)).ToString
     End Sub
 
     Private Sub SetPosition(ByVal axis As Axis, ByVal position As Double)
@@ -155,8 +155,9 @@ Partial Public Class mSChartForm
     End Sub
 
     ''' <summary>
-    ''' Returns the first index from 1 up whose log10 x value exceeds position; index 0 is never
-    ''' returned. With log10 values 1, 2, 3 at indexes 1 to 3 and position 1.5, the loop stops at 2.
+    ''' Returns the first index from 1 up whose x value exceeds position, as log10 on a "log" axis;
+    ''' index 0 is never returned, and right of the curve's last point it returns that point. With
+    ''' log10 values 1, 2, 3 at indexes 1 to 3 and position 1.5, the loop stops at 2.
     ''' If the curve is hidden, returns 0 and graphNo is left unchanged.
     ''' </summary>
     Private Function getCursorLatch(ByVal position As Double, ByRef graphNo As Integer) As Integer
@@ -165,7 +166,7 @@ Partial Public Class mSChartForm
             Dim lastElement As Long = 0
             Do
                 lastElement = lastElement + 1
-            Loop While position >= mSChartFunctions.log10(gGraphArrayX(lastElement, functionCurveNo))
+            Loop While position >= If(scaleX = "log", mSChartFunctions.log10(gGraphArrayX(lastElement, functionCurveNo)), gGraphArrayX(lastElement, functionCurveNo)) And lastElement < gGraphArrayMaxIndex
             getCursorLatch = lastElement
             ' graphNo is ByRef, so the caller's graphIndex becomes the curve being followed.
             graphNo = functionCurveNo

@@ -68,6 +68,25 @@ Public Class ChartWindowTests
                    Assert.Equal(gGraphArrayY(point, 7), area.CursorY.Position, 4)
                    ' The middle of a 10 Hz to 1 GHz axis is near 100 kHz.
                    Assert.InRange(gGraphArrayX(point, 7), 30000, 300000)
+
+                   ' On the background curve the boxes show its point, not the new curve's.
+                   window.saveButton.PerformClick()
+                   form.kVCO_TextBox.Text = "60M"
+                   form.NoiseTransferToolStripMenuItem.PerformClick()
+                   window = OpenCharts().Last()
+                   window.previous_RadioButton5.Checked = True
+                   ClickAt(window.mSChart, window.mSChart.Width \ 2, window.mSChart.Height \ 2)
+                   Assert.Equal(gGraphArrayY_Prev(point, 7).ToString(), window.y_TextBox.Text)
+                   Assert.NotEqual(gGraphArrayY(point, 7), gGraphArrayY_Prev(point, 7))
+
+                   ' Right of the last point of a sweep that stops at 300 kHz, on an axis to 1 MHz,
+                   ' the cursor stays on that last point.
+                   form.closeAll_Button.PerformClick()
+                   Answering(Enter("300k"), AddressOf form.UpperLimitToolStripMenuItem.PerformClick)
+                   form.ClosedLoopToolStripMenuItem.PerformClick()
+                   window = OpenCharts().Last()
+                   ClickAt(window.mSChart, window.mSChart.Width - 25, window.mSChart.Height \ 2)
+                   Assert.Equal(gGraphArrayX(CInt(gGraphArrayMaxIndex), 1).ToString(), window.x_TextBox.Text)
                End Sub)
     End Sub
 

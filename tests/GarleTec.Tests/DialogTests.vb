@@ -68,14 +68,4 @@ Public Class DialogTests
         Assert.StartsWith("%PDF-", IO.File.ReadAllText(path))
     End Sub
 
-    ''' <summary>
-    ''' Types value into the configuration dialog and presses OK.
-    ''' </summary>
-    Private Shared Function Enter(ByVal value As String) As Action(Of Form)
-        Return Sub(dialog)
-                   DirectCast(dialog, ConfigurationFrame).configurationTextBox.Text = value
-                   Click(dialog, "OK")
-               End Sub
-    End Function
-
 End Class

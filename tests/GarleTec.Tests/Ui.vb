@@ -126,6 +126,16 @@ Public Module Ui
     End Function
 
     ''' <summary>
+    ''' Types value into the configuration dialog and presses OK.
+    ''' </summary>
+    Public Function Enter(ByVal value As String) As Action(Of Form)
+        Return Sub(dialog)
+                   DirectCast(dialog, ConfigurationFrame).configurationTextBox.Text = value
+                   Click(dialog, "OK")
+               End Sub
+    End Function
+
+    ''' <summary>
     ''' Clicks the button of form that shows text; False when there is none.
     ''' </summary>
     Public Function Click(ByVal form As Control, ByVal text As String) As Boolean
