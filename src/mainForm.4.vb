@@ -23,12 +23,12 @@ Partial Public Class mainForm
             ' boxes below raises their TextChanged, and those handlers exit at their own guard
             ' because the flag still reads PFD, so the boxes do not update each other in a loop.
             If gstrGUI_Freq_KeyPress <> "PFD" Then Exit Sub
-            ' The forward relations are ref = pfd*R, vco = pfd*N*P and out = pfd*N*P/M. For
-            ' example, pfd = 1e6, R = 10, N = 100, P = 1 and M = 2 give ref = 10e6, vco = 100e6
-            ' and out = 50e6.
+            ' The forward relations are ref = pfd*R, vco = pfd*N*P and out = vco/(P*M) = pfd*N/M.
+            ' For example, pfd = 1e6, R = 10, N = 100, P = 1 and M = 2 give ref = 10e6, vco =
+            ' 100e6 and out = 50e6.
             refFreq_TextBox.Text = DisplaySingle(4, Val2(pFDFreq_TextBox.Text) * Val(r_TextBox.Text))
             vCOFreq_TextBox.Text = DisplaySingle(4, Val2(pFDFreq_TextBox.Text) * Val(n_TextBox.Text) * Val(p_TextBox.Text))
-            outFreq_TextBox.Text = DisplaySingle(4, Val2(pFDFreq_TextBox.Text) * Val(n_TextBox.Text) * Val(p_TextBox.Text) / Val(m_TextBox.Text))
+            outFreq_TextBox.Text = DisplaySingle(4, Val2(pFDFreq_TextBox.Text) * Val(n_TextBox.Text) / Val(m_TextBox.Text))
             ' The modified flag takes gbEnableModified rather than True, so while that value is
             ' False an edit leaves the design unmarked.
             gbModified = gbEnableModified
@@ -82,8 +82,8 @@ Partial Public Class mainForm
             If gstrGUI_Freq_KeyPress <> "Out" Then Exit Sub
             If (outFreq_TextBox.Text = "") Then outFreq_TextBox.Text = "1"
 
-            refFreq_TextBox.Text = DisplaySingle(4, Val2(outFreq_TextBox.Text) * Val(r_TextBox.Text) * Val(n_TextBox.Text) * Val(m_TextBox.Text))
-            pFDFreq_TextBox.Text = DisplaySingle(4, Val2(outFreq_TextBox.Text) * Val(n_TextBox.Text) * Val(m_TextBox.Text))
+            refFreq_TextBox.Text = DisplaySingle(4, Val2(outFreq_TextBox.Text) * Val(r_TextBox.Text) * Val(m_TextBox.Text) / Val(n_TextBox.Text))
+            pFDFreq_TextBox.Text = DisplaySingle(4, Val2(outFreq_TextBox.Text) * Val(m_TextBox.Text) / Val(n_TextBox.Text))
             vCOFreq_TextBox.Text = DisplaySingle(4, Val2(outFreq_TextBox.Text) * Val(p_TextBox.Text) * Val(m_TextBox.Text))
             gbModified = gbEnableModified
 
