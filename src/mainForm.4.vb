@@ -82,6 +82,8 @@ Partial Public Class mainForm
             If gstrGUI_Freq_KeyPress <> "Out" Then Exit Sub
             If (outFreq_TextBox.Text = "") Then outFreq_TextBox.Text = "1"
 
+            ' The inverse of out = vco/(P*M) = pfd*N/M: ref = out*M*R/N, pfd = out*M/N and
+            ' vco = out*P*M, since the VCO feeds both P and M before the output.
             refFreq_TextBox.Text = DisplaySingle(4, Val2(outFreq_TextBox.Text) * Val(r_TextBox.Text) * Val(m_TextBox.Text) / Val(n_TextBox.Text))
             pFDFreq_TextBox.Text = DisplaySingle(4, Val2(outFreq_TextBox.Text) * Val(m_TextBox.Text) / Val(n_TextBox.Text))
             vCOFreq_TextBox.Text = DisplaySingle(4, Val2(outFreq_TextBox.Text) * Val(p_TextBox.Text) * Val(m_TextBox.Text))
