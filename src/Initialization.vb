@@ -54,7 +54,7 @@ Module Initialization
     Public gGraphArrayX_Prev(0 To 1999, 0 To 9) As Single 'array of timing diagrams X axis Prev
     Public gGraphArrayY_Prev(0 To 1999, 0 To 9) As Single 'array of timing diagrams Y axis Prev
 
-    Public thirdGraph_lenght As Single
+    Public thirdGraph_length As Single
     Public thirdGraph_X As New List(Of Single)
     Public thirdGraph_Y As New List(Of Single)
 
@@ -330,10 +330,10 @@ Module Initialization
         thisIsTheFirstChart(6) = True : thisIsTheFirstChart(7) = True : thisIsTheFirstChart(8) = True
         thisIsTheFirstChart(9) = True
 
-        previosChartStoredInMemory(0) = False : previosChartStoredInMemory(1) = False : previosChartStoredInMemory(2) = False
-        previosChartStoredInMemory(3) = False : previosChartStoredInMemory(4) = False : previosChartStoredInMemory(5) = False
-        previosChartStoredInMemory(6) = False : previosChartStoredInMemory(7) = False : previosChartStoredInMemory(8) = False
-        previosChartStoredInMemory(9) = False
+        previousChartStoredInMemory(0) = False : previousChartStoredInMemory(1) = False : previousChartStoredInMemory(2) = False
+        previousChartStoredInMemory(3) = False : previousChartStoredInMemory(4) = False : previousChartStoredInMemory(5) = False
+        previousChartStoredInMemory(6) = False : previousChartStoredInMemory(7) = False : previousChartStoredInMemory(8) = False
+        previousChartStoredInMemory(9) = False
         gGraphArrayY_Heading(0) = "Filter Transfer"
         gGraphArrayY_Heading(1) = "PLL Closed Loop Response"
         gGraphArrayY_Heading(2) = "PLL Phase Margin"

@@ -92,7 +92,7 @@ Partial Public Class mSChartForm
 
         ' MouseUp clears this flag while it moves the cursor, so position changes raised by that
         ' snapping do not run SetPosition and change arrayIndex.
-        If (mouseInteractiton = True) Then
+        If (mouseInteraction = True) Then
             SetPosition(e.Axis, e.NewPosition)
         End If
 
@@ -104,7 +104,7 @@ Partial Public Class mSChartForm
 
         ' Moves the cursor onto the data point at arrayIndex; on a "log" axis the position is the
         ' log10 of the value.
-        mouseInteractiton = False
+        mouseInteraction = False
         If (actualCurveSelected = True) Then
             If scaleX = "log" Then
                 mSChart.ChartAreas("ChartArea").CursorX.Position = (mSChartFunctions.log10(CDbl(gGraphArrayX(arrayIndex, graphIndex).ToString)))
@@ -136,7 +136,7 @@ Partial Public Class mSChartForm
 
 
         ' Set again only after both cursor positions are written.
-        mouseInteractiton = True
+        mouseInteraction = True
         x_TextBox.Text = If(actualCurveSelected, gGraphArrayX(arrayIndex, graphIndex), gGraphArrayX_Prev(arrayIndex, graphIndex)).ToString
         y_TextBox.Text = If(actualCurveSelected, gGraphArrayY(arrayIndex, graphIndex), gGraphArrayY_Prev(arrayIndex, graphIndex)).ToString
     End Sub

@@ -407,7 +407,7 @@ Partial Public Class mSChartForm
 
     ''' <summary>
     ''' Shows or hides the background curve in this window only. The choice is kept in the shared
-    ''' previosChartStoredInMemory flags, which windows opened later read in their Load handler.
+    ''' previousChartStoredInMemory flags, which windows opened later read in their Load handler.
     ''' actual_Label1 must hold one of the ten titles; otherwise the index stays -1.
     ''' </summary>
     Private Sub releaseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles releaseButton.Click
@@ -439,7 +439,7 @@ Partial Public Class mSChartForm
                 myLabelIndex = 9
         End Select
 
-        Dim checkboxAtLEastOneChecked As Boolean = False
+        Dim checkboxAtLeastOneChecked As Boolean = False
 
         ' The background series being enabled is the only thing that decides the direction of the
         ' toggle. The button text names the action the next click will perform.
@@ -447,40 +447,40 @@ Partial Public Class mSChartForm
 
             releaseButton.Text = "Background ON"
 
-            previosChartStoredInMemory(myLabelIndex) = False
+            previousChartStoredInMemory(myLabelIndex) = False
 
             ' A Gvco window also carries GRef, Gdet, Gin, Gfdn and Gfdp (indexes 4 to 8). Their
             ' flags therefore follow index 3, although only series 13 is switched here.
             If myLabelIndex = 3 Then    'gvco
-                previosChartStoredInMemory(4) = False
-                previosChartStoredInMemory(5) = False
-                previosChartStoredInMemory(6) = False
-                previosChartStoredInMemory(7) = False
-                previosChartStoredInMemory(8) = False
+                previousChartStoredInMemory(4) = False
+                previousChartStoredInMemory(5) = False
+                previousChartStoredInMemory(6) = False
+                previousChartStoredInMemory(7) = False
+                previousChartStoredInMemory(8) = False
             End If
 
             'controllo se almeno una curva è rimasta selezionata 
-            checkboxAtLEastOneChecked = False
+            checkboxAtLeastOneChecked = False
             ' Hidden rows are skipped. Only visible actual curves count as still shown.
             If actual_CheckBox1.Visible And actual_CheckBox1.Checked Then
-                checkboxAtLEastOneChecked = True
+                checkboxAtLeastOneChecked = True
             Else
                 If actual_CheckBox2.Visible And actual_CheckBox2.Checked Then
-                    checkboxAtLEastOneChecked = True
+                    checkboxAtLeastOneChecked = True
                 Else
                     If actual_CheckBox3.Visible And actual_CheckBox3.Checked Then
-                        checkboxAtLEastOneChecked = True
+                        checkboxAtLeastOneChecked = True
                     Else
                         If actual_CheckBox4.Visible And actual_CheckBox4.Checked Then
-                            checkboxAtLEastOneChecked = True
+                            checkboxAtLeastOneChecked = True
                         Else
                             If actual_CheckBox5.Visible And actual_CheckBox5.Checked Then
-                                checkboxAtLEastOneChecked = True
+                                checkboxAtLeastOneChecked = True
                             Else
                                 If actual_CheckBox6.Visible And actual_CheckBox6.Checked Then
-                                    checkboxAtLEastOneChecked = True
+                                    checkboxAtLeastOneChecked = True
                                 Else
-                                    checkboxAtLEastOneChecked = False
+                                    checkboxAtLeastOneChecked = False
                                 End If
                             End If
                         End If
@@ -491,7 +491,7 @@ Partial Public Class mSChartForm
             ' Setting Checked raises viewCurveCheckBox_CheckedChanged, which enables the series
             ' and radio button and re-runs the lock. This way the window is never left empty once
             ' the background is hidden.
-            If Not checkboxAtLEastOneChecked Then
+            If Not checkboxAtLeastOneChecked Then
                 actual_CheckBox1.Checked = True
                 actual_RadioButton1.Checked = True
             End If
@@ -500,14 +500,14 @@ Partial Public Class mSChartForm
         Else
             releaseButton.Text = "Background OFF"
             'save in memory
-            previosChartStoredInMemory(myLabelIndex) = True
+            previousChartStoredInMemory(myLabelIndex) = True
 
             If myLabelIndex = 3 Then
-                previosChartStoredInMemory(4) = True
-                previosChartStoredInMemory(5) = True
-                previosChartStoredInMemory(6) = True
-                previosChartStoredInMemory(7) = True
-                previosChartStoredInMemory(8) = True
+                previousChartStoredInMemory(4) = True
+                previousChartStoredInMemory(5) = True
+                previousChartStoredInMemory(6) = True
+                previousChartStoredInMemory(7) = True
+                previousChartStoredInMemory(8) = True
             End If
 
             mSChart.Series(10 + myLabelIndex).Enabled = True
@@ -616,18 +616,18 @@ Partial Public Class mSChartForm
         ' background button enabled (see the Load handler). For Gvco the same applies to indexes 4
         ' to 8.
         thisIsTheFirstChart(myLabelIndex) = False
-        previosChartStoredInMemory(myLabelIndex) = True
+        previousChartStoredInMemory(myLabelIndex) = True
         If myLabelIndex = 3 Then
             thisIsTheFirstChart(4) = False
             thisIsTheFirstChart(5) = False
             thisIsTheFirstChart(6) = False
             thisIsTheFirstChart(7) = False
             thisIsTheFirstChart(8) = False
-            previosChartStoredInMemory(4) = True
-            previosChartStoredInMemory(5) = True
-            previosChartStoredInMemory(6) = True
-            previosChartStoredInMemory(7) = True
-            previosChartStoredInMemory(8) = True
+            previousChartStoredInMemory(4) = True
+            previousChartStoredInMemory(5) = True
+            previousChartStoredInMemory(6) = True
+            previousChartStoredInMemory(7) = True
+            previousChartStoredInMemory(8) = True
         End If
 
     End Sub
@@ -674,7 +674,7 @@ Partial Public Class mSChartForm
             releaseButton.Enabled = True
             ' Follows the last background choice made in any window of this type, so a new window
             ' matches the others.
-            If previosChartStoredInMemory(myLabelIndex) = True Then
+            If previousChartStoredInMemory(myLabelIndex) = True Then
                 releaseButton.Text = "Background OFF"
                 previousGroupBox.Visible = True
             Else

@@ -15,7 +15,7 @@ Partial Public Class mSChartForm
     ''' </summary>
     Public scaleX As String
     Public scaleY As String
-    Private mouseInteractiton As Boolean = True
+    Private mouseInteraction As Boolean = True
     Private actualCurveSelected As Boolean = True
 
     ''' <summary>

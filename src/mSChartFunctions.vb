@@ -23,7 +23,7 @@ Module mSChartFunctions
     Public msChartColors(9) As System.Drawing.Color
     Public msChartColors_previous(9) As System.Drawing.Color
     Public thisIsTheFirstChart(9) As Boolean
-    Public previosChartStoredInMemory(9) As Boolean
+    Public previousChartStoredInMemory(9) As Boolean
 
 
     ''' <summary>
@@ -51,7 +51,7 @@ ErrHandler:
     ''' colour swatch and heading. LegendNo values outside 1 to 6 match no Case and change nothing.
     ''' curveNo indexes the colour arrays, which hold entries 0 to 9.
     ''' </summary>
-    Public Sub initialiceSelectedLegend(ByVal LegendNo As Int64, ByVal curveNo As Int64, ByVal actual As Boolean, ByVal chartIndex As Int32)
+    Public Sub initializeSelectedLegend(ByVal LegendNo As Int64, ByVal curveNo As Int64, ByVal actual As Boolean, ByVal chartIndex As Int32)
         If actual = True Then
             Select Case LegendNo
                 Case 1
@@ -162,14 +162,14 @@ ErrHandler:
     ''' Legend row 1 always shows functionIndex.
     ''' </summary>
     Public Sub initializeLegend(ByVal isItActual As Boolean, ByVal chartIndex As Int32, ByVal functionIndex As Int32)
-        Call initialiceSelectedLegend(1, functionIndex, isItActual, chartIndex)
+        Call initializeSelectedLegend(1, functionIndex, isItActual, chartIndex)
         ' Index 3 brings curves 4 to 8 along with it, filling legend rows 2 to 6.
         If functionIndex = 3 Then
-            Call initialiceSelectedLegend(2, 4, isItActual, chartIndex)
-            Call initialiceSelectedLegend(3, 5, isItActual, chartIndex)
-            Call initialiceSelectedLegend(4, 6, isItActual, chartIndex)
-            Call initialiceSelectedLegend(5, 7, isItActual, chartIndex)
-            Call initialiceSelectedLegend(6, 8, isItActual, chartIndex)
+            Call initializeSelectedLegend(2, 4, isItActual, chartIndex)
+            Call initializeSelectedLegend(3, 5, isItActual, chartIndex)
+            Call initializeSelectedLegend(4, 6, isItActual, chartIndex)
+            Call initializeSelectedLegend(5, 7, isItActual, chartIndex)
+            Call initializeSelectedLegend(6, 8, isItActual, chartIndex)
         End If
     End Sub
     ''' <summary>
@@ -182,8 +182,8 @@ ErrHandler:
         For I = 0 To gGraphArrayMaxSignalIndex
             If gGraphArrayShow(I) = True Then
                 ' A seventh or later shown curve gets LegendNo 7 or more, which
-                ' initialiceSelectedLegend ignores.
-                Call initialiceSelectedLegend(legendNo, I, isItActual, chartIndex)
+                ' initializeSelectedLegend ignores.
+                Call initializeSelectedLegend(legendNo, I, isItActual, chartIndex)
                 legendNo = legendNo + 1
             End If
         Next
@@ -415,15 +415,15 @@ ErrHandler:
                         For K = 0 To gGraphArrayMaxIndex
                             .mSChart.Series(10 + I).Points.AddXY(gGraphArrayX_Prev(K, I), gGraphArrayY_Prev(K, I))
                         Next K
-                        .mSChart.Series(10 + I).Enabled = previosChartStoredInMemory(I)
+                        .mSChart.Series(10 + I).Enabled = previousChartStoredInMemory(I)
                     End If
                 End If
             Next I
 
             ' Series 20 is the imported third curve.
             .mSChart.Series(20).Enabled = False
-            If mainForm.thirtGraph_CheckBox.Checked Then
-                For K = 0 To thirdGraph_lenght - 1
+            If mainForm.thirdGraph_CheckBox.Checked Then
+                For K = 0 To thirdGraph_length - 1
                     .mSChart.Series(20).Points.AddXY(thirdGraph_X(K), thirdGraph_Y(K))
                 Next K
                 .curve3_CheckBox.Visible = True

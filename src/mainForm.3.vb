@@ -34,7 +34,7 @@ Partial Public Class mainForm
         bIllegalFileContents = False
 
         'reset 3rd graph
-        thirdGraph_lenght = False
+        thirdGraph_length = False
         ' The lists are cleared first, so a file without a graph section leaves no earlier points
         ' behind.
         thirdGraph_X.Clear()
@@ -150,7 +150,7 @@ Partial Public Class mainForm
                     ' This second Input reads the y value after the comma written by SaveFile.
                     thirdGraph_Y.Add(val2(strBuffer))
                     'count data
-                    thirdGraph_lenght += 1
+                    thirdGraph_length += 1
                 End If
             End If
 
@@ -195,9 +195,9 @@ Partial Public Class mainForm
         ' The checkbox is ticked whenever an IMPORT_GRAPH line was found, even if no points
         ' followed it.
         If bImport_Graph3 Then
-            thirtGraph_CheckBox.Checked = True
+            thirdGraph_CheckBox.Checked = True
         Else
-            thirtGraph_CheckBox.Checked = False
+            thirdGraph_CheckBox.Checked = False
         End If
 
         ' strBuffer still holds the offending line, because the loop ends right after reading it.
@@ -285,10 +285,10 @@ FileNotFound:
         Dim i As Integer
         ' The imported curve is written only when it is shown and has points; otherwise it is
         ' dropped from the file.
-        If thirtGraph_CheckBox.Checked And thirdGraph_lenght > 0 Then
+        If thirdGraph_CheckBox.Checked And thirdGraph_length > 0 Then
             PrintLine(1, "IMPORT_GRAPH")
-            ' thirdGraph_lenght must equal the number of items in both lists.
-            For i = 0 To thirdGraph_lenght - 1
+            ' thirdGraph_length must equal the number of items in both lists.
+            For i = 0 To thirdGraph_length - 1
                 PrintLine(1, CStr(thirdGraph_X(i)) & "," & CStr(thirdGraph_Y(i)))
             Next
         End If

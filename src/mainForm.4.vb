@@ -8,7 +8,7 @@ Partial Public Class mainForm
         ' Before initialization the frequency and divider handlers do nothing, so filling the
         ' boxes at startup does not set off recalculation. The loop and filter handlers have no
         ' such guard.
-        If PROGRAM_INITIALIZED Then
+        If program_Initialized Then
             ' An empty box becomes "1" so the frequencies derived from it are not zero. The
             ' assignment raises this handler once more with the new text.
             If (pFDFreq_TextBox.Text = "") Then pFDFreq_TextBox.Text = "1"
@@ -17,7 +17,7 @@ Partial Public Class mainForm
             ' frequency. For example, f = 1e6, R3 = 1e3 and C3 = 1e-9 give 2*pi, about 6.283, and
             ' that gives about 16.07 dB. It is skipped when any factor is zero. It sits above the
             ' guard, so it also runs when another box rewrites this one.
-            If Val2(r3_TextBox.Text) <> 0 And Val2(c3_TextBox.Text) <> 0 And Val2(pFDFreq_TextBox.Text) <> 0 Then attenuation_TextBox.Text = DisplaySingle(4, -20 * log10(1 / Sqrt((2 * PI * Val2(pFDFreq_TextBox.Text) * Val2(r3_TextBox.Text) * Val2(c3_TextBox.Text)) ^ 2 + 1)))
+            If val2(r3_TextBox.Text) <> 0 And val2(c3_TextBox.Text) <> 0 And val2(pFDFreq_TextBox.Text) <> 0 Then attenuation_TextBox.Text = DisplaySingle(4, -20 * log10(1 / Sqrt((2 * PI * val2(pFDFreq_TextBox.Text) * val2(r3_TextBox.Text) * val2(c3_TextBox.Text)) ^ 2 + 1)))
 
             ' Only an edit typed into this box passes this guard. Setting the other frequency
             ' boxes below raises their TextChanged, and those handlers exit at their own guard
@@ -26,9 +26,9 @@ Partial Public Class mainForm
             ' The forward relations are ref = pfd*R, vco = pfd*N*P and out = vco/(P*M) = pfd*N/M.
             ' For example, pfd = 1e6, R = 10, N = 100, P = 1 and M = 2 give ref = 10e6, vco =
             ' 100e6 and out = 50e6.
-            refFreq_TextBox.Text = DisplaySingle(4, Val2(pFDFreq_TextBox.Text) * Val(r_TextBox.Text))
-            vCOFreq_TextBox.Text = DisplaySingle(4, Val2(pFDFreq_TextBox.Text) * Val(n_TextBox.Text) * Val(p_TextBox.Text))
-            outFreq_TextBox.Text = DisplaySingle(4, Val2(pFDFreq_TextBox.Text) * Val(n_TextBox.Text) / Val(m_TextBox.Text))
+            refFreq_TextBox.Text = DisplaySingle(4, val2(pFDFreq_TextBox.Text) * Val(r_TextBox.Text))
+            vCOFreq_TextBox.Text = DisplaySingle(4, val2(pFDFreq_TextBox.Text) * Val(n_TextBox.Text) * Val(p_TextBox.Text))
+            outFreq_TextBox.Text = DisplaySingle(4, val2(pFDFreq_TextBox.Text) * Val(n_TextBox.Text) / Val(m_TextBox.Text))
             ' The modified flag takes gbEnableModified rather than True, so while that value is
             ' False an edit leaves the design unmarked.
             gbModified = gbEnableModified
@@ -50,7 +50,7 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub vCOFreq_TextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles vCOFreq_TextBox.TextChanged
-        If PROGRAM_INITIALIZED Then
+        If program_Initialized Then
             ' The label follows every change, including values written here by other handlers,
             ' because it is updated before the source guard.
             vCOFreq_Label.Text = vCOFreq_TextBox.Text & "Hz"
@@ -60,9 +60,9 @@ Partial Public Class mainForm
             ' box is replaced.
             If (vCOFreq_TextBox.Text = "") Then vCOFreq_TextBox.Text = "1"
 
-            refFreq_TextBox.Text = DisplaySingle(4, Val2(vCOFreq_TextBox.Text) * Val(r_TextBox.Text) / Val(n_TextBox.Text) / Val(p_TextBox.Text))
-            pFDFreq_TextBox.Text = DisplaySingle(4, Val2(vCOFreq_TextBox.Text) / Val(n_TextBox.Text) / Val(p_TextBox.Text))
-            outFreq_TextBox.Text = DisplaySingle(4, Val2(vCOFreq_TextBox.Text) / Val(p_TextBox.Text) / Val(m_TextBox.Text))
+            refFreq_TextBox.Text = DisplaySingle(4, val2(vCOFreq_TextBox.Text) * Val(r_TextBox.Text) / Val(n_TextBox.Text) / Val(p_TextBox.Text))
+            pFDFreq_TextBox.Text = DisplaySingle(4, val2(vCOFreq_TextBox.Text) / Val(n_TextBox.Text) / Val(p_TextBox.Text))
+            outFreq_TextBox.Text = DisplaySingle(4, val2(vCOFreq_TextBox.Text) / Val(p_TextBox.Text) / Val(m_TextBox.Text))
             gbModified = gbEnableModified
 
             Call cap(gbModified)
@@ -78,15 +78,15 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub outFreq_TextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles outFreq_TextBox.TextChanged
-        If PROGRAM_INITIALIZED Then
+        If program_Initialized Then
             If gstrGUI_Freq_KeyPress <> "Out" Then Exit Sub
             If (outFreq_TextBox.Text = "") Then outFreq_TextBox.Text = "1"
 
             ' The inverse of out = vco/(P*M) = pfd*N/M: ref = out*M*R/N, pfd = out*M/N and
             ' vco = out*P*M, since the VCO feeds both P and M before the output.
-            refFreq_TextBox.Text = DisplaySingle(4, Val2(outFreq_TextBox.Text) * Val(r_TextBox.Text) * Val(m_TextBox.Text) / Val(n_TextBox.Text))
-            pFDFreq_TextBox.Text = DisplaySingle(4, Val2(outFreq_TextBox.Text) * Val(m_TextBox.Text) / Val(n_TextBox.Text))
-            vCOFreq_TextBox.Text = DisplaySingle(4, Val2(outFreq_TextBox.Text) * Val(p_TextBox.Text) * Val(m_TextBox.Text))
+            refFreq_TextBox.Text = DisplaySingle(4, val2(outFreq_TextBox.Text) * Val(r_TextBox.Text) * Val(m_TextBox.Text) / Val(n_TextBox.Text))
+            pFDFreq_TextBox.Text = DisplaySingle(4, val2(outFreq_TextBox.Text) * Val(m_TextBox.Text) / Val(n_TextBox.Text))
+            vCOFreq_TextBox.Text = DisplaySingle(4, val2(outFreq_TextBox.Text) * Val(p_TextBox.Text) * Val(m_TextBox.Text))
             gbModified = gbEnableModified
 
             Call cap(gbModified)
@@ -102,7 +102,7 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub r_TextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r_TextBox.TextChanged
-        If PROGRAM_INITIALIZED Then
+        If program_Initialized Then
             ' Dividers are held at 1 or more because the frequency formulas divide by them. Val of
             ' an empty box is 0, so clearing the box gives "1". Assigning Text raises this handler
             ' again, so the recalculation below also runs in that nested call.
@@ -127,7 +127,7 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub n_TextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles n_TextBox.TextChanged
-        If PROGRAM_INITIALIZED Then
+        If program_Initialized Then
             If (Val(n_TextBox.Text) < 1) Then n_TextBox.Text = CStr(1)
             gstrGUI_Freq_KeyPress = "Ref"
             Call refFreq_TextBox_TextChanged(refFreq_TextBox, New System.EventArgs())
@@ -144,7 +144,7 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub p_TextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles p_TextBox.TextChanged
-        If PROGRAM_INITIALIZED Then
+        If program_Initialized Then
             If (Val(p_TextBox.Text) < 1) Then p_TextBox.Text = CStr(1)
             gstrGUI_Freq_KeyPress = "Ref"
             Call refFreq_TextBox_TextChanged(refFreq_TextBox, New System.EventArgs())
@@ -162,7 +162,7 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub m_TextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_TextBox.TextChanged
-        If PROGRAM_INITIALIZED Then
+        If program_Initialized Then
             If (Val(m_TextBox.Text) < 1) Then m_TextBox.Text = CStr(1)
             gstrGUI_Freq_KeyPress = "Ref"
             Call refFreq_TextBox_TextChanged(refFreq_TextBox, New System.EventArgs())
@@ -183,7 +183,7 @@ Partial Public Class mainForm
         ' The red marking applies only with the external loop enabled. Entering the box restores
         ' the normal colour until the next change.
         If externalLoop_CheckBox.CheckState = CheckState.Checked Then
-            If Val2(gamma_TextBox.Text) <= 0 Then
+            If val2(gamma_TextBox.Text) <= 0 Then
                 gamma_TextBox.BackColor = System.Drawing.Color.Red
             Else
                 gamma_TextBox.BackColor = System.Drawing.SystemColors.Window
@@ -210,7 +210,7 @@ Partial Public Class mainForm
 
     Private Sub t3Tot1_TextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles t3Tot1_TextBox.TextChanged
         If externalLoop_CheckBox.CheckState = CheckState.Checked Then
-            If Val2(t3Tot1_TextBox.Text) <= 0 Then
+            If val2(t3Tot1_TextBox.Text) <= 0 Then
                 t3Tot1_TextBox.BackColor = System.Drawing.Color.Red
             Else
                 t3Tot1_TextBox.BackColor = System.Drawing.SystemColors.Window
@@ -409,7 +409,7 @@ Partial Public Class mainForm
     Private Sub c1_TextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c1_TextBox.TextChanged
         ' Zero or negative part values are flagged red and, unlike the tolerance boxes, do not
         ' mark the design modified until corrected.
-        If Val2(c1_TextBox.Text) <= 0 Then
+        If val2(c1_TextBox.Text) <= 0 Then
             c1_TextBox.BackColor = System.Drawing.Color.Red
         Else
             c1_TextBox.BackColor = System.Drawing.SystemColors.Window
@@ -450,7 +450,7 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub r2_TextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles r2_TextBox.TextChanged
-        If Val2(r2_TextBox.Text) <= 0 Then
+        If val2(r2_TextBox.Text) <= 0 Then
             r2_TextBox.BackColor = System.Drawing.Color.Red
         Else
             r2_TextBox.BackColor = System.Drawing.SystemColors.Window
@@ -490,7 +490,7 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub c2_TextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles c2_TextBox.TextChanged
-        If Val2(c2_TextBox.Text) <= 0 Then
+        If val2(c2_TextBox.Text) <= 0 Then
             c2_TextBox.BackColor = System.Drawing.Color.Red
         Else
             c2_TextBox.BackColor = System.Drawing.SystemColors.Window

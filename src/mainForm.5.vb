@@ -172,7 +172,7 @@ Partial Public Class mainForm
         Dim c3 As Single
         Dim r2 As Single
         Dim r3 As Single
-        Dim selceted_c3_index As Single
+        Dim selected_c3_index As Single
 
         Dim s_kVCO As String
         ' This throws when no currentCP_ComboBox item is selected, since SelectedIndex is -1.
@@ -188,7 +188,7 @@ Partial Public Class mainForm
             If (Me.externalLoop_CheckBox.CheckState = CheckState.Checked) Then 'If control internal compute RC
                 SuggestRCs(val2(s_kVCO), val2(Me.currentCPMargin_TextBox.Text), val2(Me.kVCO_TextBox.Text), val2(Me.kVCOMargin_TextBox.Text), val2(Me.loopBW_TextBox.Text), _
                     val2(Me.gamma_TextBox.Text), val2(Me.t3Tot1_TextBox.Text), CLng(Val(Me.n_TextBox.Text)), CLng(Val(Me.p_TextBox.Text)), _
-                    val2(s_cVCO), val2(Me.phaseMargin_TextBox.Text), c1, c2, c3, r2, r3, selceted_c3_index)
+                    val2(s_cVCO), val2(Me.phaseMargin_TextBox.Text), c1, c2, c3, r2, r3, selected_c3_index)
                 ' Rounding to standard values happens before display, so the boxes show the
                 ' rounded parts.
                 If (standardRC_CheckBox.Checked = True) Then
@@ -207,7 +207,7 @@ Partial Public Class mainForm
                 ' These indexes are set after the text boxes, so their SelectedIndexChanged
                 ' handlers run last. When an index actually changes, the bandwidth and attenuation
                 ' shown come from the combo items, not from the text boxes.
-                c3_ComboBox.SelectedIndex = CInt(selceted_c3_index)
+                c3_ComboBox.SelectedIndex = CInt(selected_c3_index)
                 r3_ComboBox.SelectedIndex = 0
                 ' Tolerances reset to 0 for the newly suggested values.
                 c1Tol_TextBox.Text = "0"

@@ -60,7 +60,7 @@ Partial Class mainForm
         Me.HzLabel_1 = New System.Windows.Forms.Label()
         Me.refFreq_TextBox = New System.Windows.Forms.TextBox()
         Me.GroupBox4 = New System.Windows.Forms.GroupBox()
-        Me.thirtGraph_CheckBox = New System.Windows.Forms.CheckBox()
+        Me.thirdGraph_CheckBox = New System.Windows.Forms.CheckBox()
         Me.closeAll_Button = New System.Windows.Forms.Button()
         Me.phaseMargin_Button = New System.Windows.Forms.Button()
         Me.openLoop_Button = New System.Windows.Forms.Button()
@@ -717,7 +717,7 @@ Partial Class mainForm
         '
         'GroupBox4
         '
-        Me.GroupBox4.Controls.Add(Me.thirtGraph_CheckBox)
+        Me.GroupBox4.Controls.Add(Me.thirdGraph_CheckBox)
         Me.GroupBox4.Controls.Add(Me.closeAll_Button)
         Me.GroupBox4.Controls.Add(Me.phaseMargin_Button)
         Me.GroupBox4.Controls.Add(Me.openLoop_Button)
@@ -729,16 +729,16 @@ Partial Class mainForm
         Me.GroupBox4.TabStop = False
         Me.GroupBox4.Text = "Graph"
         '
-        'thirtGraph_CheckBox
+        'thirdGraph_CheckBox
         '
-        Me.thirtGraph_CheckBox.AutoSize = True
-        Me.thirtGraph_CheckBox.Enabled = False
-        Me.thirtGraph_CheckBox.Location = New System.Drawing.Point(6, 16)
-        Me.thirtGraph_CheckBox.Name = "thirtGraph_CheckBox"
-        Me.thirtGraph_CheckBox.Size = New System.Drawing.Size(111, 17)
-        Me.thirtGraph_CheckBox.TabIndex = 41
-        Me.thirtGraph_CheckBox.Text = "3rd Curve Loaded"
-        Me.thirtGraph_CheckBox.UseVisualStyleBackColor = True
+        Me.thirdGraph_CheckBox.AutoSize = True
+        Me.thirdGraph_CheckBox.Enabled = False
+        Me.thirdGraph_CheckBox.Location = New System.Drawing.Point(6, 16)
+        Me.thirdGraph_CheckBox.Name = "thirdGraph_CheckBox"
+        Me.thirdGraph_CheckBox.Size = New System.Drawing.Size(111, 17)
+        Me.thirdGraph_CheckBox.TabIndex = 41
+        Me.thirdGraph_CheckBox.Text = "3rd Curve Loaded"
+        Me.thirdGraph_CheckBox.UseVisualStyleBackColor = True
         '
         'closeAll_Button
         '

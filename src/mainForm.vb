@@ -13,7 +13,7 @@ Partial Public Class mainForm
     Friend WithEvents exit_Button As System.Windows.Forms.Button
     Friend WithEvents output_TextBox As System.Windows.Forms.TextBox
     Friend WithEvents standardRC_CheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents thirtGraph_CheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents thirdGraph_CheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents Cancel_Button As System.Windows.Forms.Button
     Friend WithEvents Apply_Button As System.Windows.Forms.Button
     Friend WithEvents externalLoop_CheckBox As System.Windows.Forms.CheckBox

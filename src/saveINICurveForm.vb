@@ -65,7 +65,7 @@ Public Class saveINICurveForm
         thirdGraph_Y.Clear()
 
         ' The extra one counts the first point, added before the loop.
-        thirdGraph_lenght = Val(Me.pointsSave_TextBox.Text) + 1
+        thirdGraph_length = Val(Me.pointsSave_TextBox.Text) + 1
         thirdGraph_X.Add(mSChartFunctions.myCharts(Me.INI_ChartIndex).mSChart.Series(functionNo).Points(0).XValue)
         thirdGraph_Y.Add(mSChartFunctions.myCharts(Me.INI_ChartIndex).mSChart.Series(functionNo).Points(0).YValues(0))
         Dim i As Integer
@@ -73,7 +73,7 @@ Public Class saveINICurveForm
             thirdGraph_X.Add(mSChartFunctions.myCharts(Me.INI_ChartIndex).mSChart.Series(functionNo).Points(Math.Round(inc * i) - 1).XValue)
             thirdGraph_Y.Add(mSChartFunctions.myCharts(Me.INI_ChartIndex).mSChart.Series(functionNo).Points(Math.Round(inc * i) - 1).YValues(0))
         Next
-        mainForm.thirtGraph_CheckBox.Checked = True
+        mainForm.thirdGraph_CheckBox.Checked = True
         ' Only visible charts among the 20 slots get the trace. Hidden ones keep their old
         ' series 20.
         For i = 0 To 19
@@ -82,7 +82,7 @@ Public Class saveINICurveForm
                     ' Cleared first so that a repeated save replaces the trace instead of
                     ' appending to it.
                     mSChartFunctions.myCharts(i).mSChart.Series(20).Points.Clear()
-                    For test1 = 0 To thirdGraph_lenght - 1
+                    For test1 = 0 To thirdGraph_length - 1
                         mSChartFunctions.myCharts(i).mSChart.Series(20).Points.AddXY(thirdGraph_X(test1), thirdGraph_Y(test1))
                     Next
                     mSChartFunctions.myCharts(i).curve3_CheckBox.Visible = True

@@ -148,7 +148,7 @@ Public Class ChartWindowTests
                    Assert.Equal(11, Array.IndexOf(lines, "END") - Array.IndexOf(lines, "IMPORT_GRAPH") - 1)
 
                    thirdGraph_X.Clear()
-                   form.thirtGraph_CheckBox.Checked = False
+                   form.thirdGraph_CheckBox.Checked = False
                    Answering(ChooseFile(path), AddressOf form.OpenToolStripMenuItem.PerformClick)
                    form.PhaseMarginToolStripMenuItem.PerformClick()
                    Dim opened = OpenCharts().Last()
