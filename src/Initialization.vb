@@ -450,7 +450,7 @@ Err_val2:
     ''' exponent.
     ''' </summary>
     Function DisplaySingle(ByVal MaxPrecision As Long, ByVal s As Single) As String 'this function is not applied to a char obect, and will not work with string as input
-        On Error GoTo Err_DispDCV_w_pow3
+        On Error GoTo Err_DisplaySingle
         Dim POWER_UP(0 To 15) As String, POWER_DOWN(0 To 15) As String
         Dim THIS_SIGN As Long, idx2 As Long
 
@@ -545,7 +545,7 @@ Err_val2:
         ' Without this exit, execution would fall into the error handler.
         Exit Function
 
-Err_DispDCV_w_pow3:
+Err_DisplaySingle:
         Call UnHandledError("DisplaySingle")
     End Function
 #End Region

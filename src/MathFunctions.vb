@@ -32,7 +32,7 @@ Module MathFunctions
         Dim wo As Single, w As Single, wt3tot2 As Single
         Dim t3 As Single, T1 As Single, tTot1 As Single, t3OverT1 As Single
         Dim C1Scs_s As String, C2Scs_s As String, R2Scs_s As String, C3Scs_s As String, R3Scs_s As String
-        Dim fd As Single, Int_ As Integer, incr As Single, Tp As Single, To_ As Single, tr As Single
+        Dim fd As Single, pointIndex As Integer, incr As Single, Tp As Single, To_ As Single, tr As Single
         Dim Kp As ComplexFunctions.cpx, nDiv As ComplexFunctions.cpx, t_1 As ComplexFunctions.cpx, n_Ref As ComplexFunctions.cpx
         Dim N_VCO_div As ComplexFunctions.cpx, g_tRef As ComplexFunctions.cpx, N_PLL_div As ComplexFunctions.cpx, z0 As ComplexFunctions.cpx
         Dim N_E As ComplexFunctions.cpx, hs As ComplexFunctions.cpx, t_ As ComplexFunctions.cpx, h_ As ComplexFunctions.cpx
@@ -74,7 +74,7 @@ Module MathFunctions
         If Not (graphIndex = -1) Then
 
             Tp = 1 'set to 1 volt, since this a voltage to phase transfer function
-            Int_ = 0
+            pointIndex = 0
 
             If mainForm.UltraResGraph_CheckBox.CheckState = CheckState.Checked Then
                 ' incr is in decades: 0.01 gives 100 points per decade, 0.1 gives 10. A 1 kHz to
@@ -115,7 +115,7 @@ Module MathFunctions
                 ' X is stored in hertz before w becomes rad/s on the next line. Graphs plot
                 ' against frequency, while every transfer function below uses angular frequency.
                 w = 10 ^ logF
-                gGraphArrayX(Int_, graphIndex) = w
+                gGraphArrayX(pointIndex, graphIndex) = w
 
                 w = w * 2 * 3.14159265358979
 
@@ -164,36 +164,36 @@ Module MathFunctions
                     ' written.
                     Case 0
                         ' Stored as a plain magnitude ratio, not in dB.
-                        gGraphArrayY(Int_, 0) = ComplexFunctions.imabs(hs)
+                        gGraphArrayY(pointIndex, 0) = ComplexFunctions.imabs(hs)
                     Case 1
-                        gGraphArrayY(Int_, 1) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(h_))
+                        gGraphArrayY(pointIndex, 1) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(h_))
                     Case 2
                         ' imarg returns radians and 57.2958 converts to degrees. The 180° offset
                         ' turns the open-loop phase into its distance from -180°, so the value
                         ' read at the 0 dB crossing is the phase margin. For example -2.35 rad
                         ' gives -134.6°, plotted as 45.4°.
-                        gGraphArrayY(Int_, 2) = 180.0# + 57.29577951308238 * ComplexFunctions.imarg(t_) 'in radiants
+                        gGraphArrayY(pointIndex, 2) = 180.0# + 57.29577951308238 * ComplexFunctions.imarg(t_) 'in radiants
                     Case 3
                         For k As Integer = 4 To 8
-                            gGraphArrayX(Int_, k) = gGraphArrayX(Int_, 3)
+                            gGraphArrayX(pointIndex, k) = gGraphArrayX(pointIndex, 3)
                         Next
-                        gGraphArrayY(Int_, 3) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(N_E))
-                        gGraphArrayY(Int_, 4) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(z0))
-                        gGraphArrayY(Int_, 5) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(t_1))
-                        gGraphArrayY(Int_, 6) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(N_PLL_div))
-                        gGraphArrayY(Int_, 7) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(n_Ref))
-                        gGraphArrayY(Int_, 8) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(N_VCO_div))
+                        gGraphArrayY(pointIndex, 3) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(N_E))
+                        gGraphArrayY(pointIndex, 4) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(z0))
+                        gGraphArrayY(pointIndex, 5) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(t_1))
+                        gGraphArrayY(pointIndex, 6) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(N_PLL_div))
+                        gGraphArrayY(pointIndex, 7) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(n_Ref))
+                        gGraphArrayY(pointIndex, 8) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(N_VCO_div))
                     Case 9
-                        gGraphArrayY(Int_, 9) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(t_))
+                        gGraphArrayY(pointIndex, 9) = 20 * mSChartFunctions.log10(ComplexFunctions.imabs(t_))
                 End Select
 
-                Int_ = Int_ + 1
+                pointIndex = pointIndex + 1
             Next
 
             gGraphArrayMaxSignalIndex = 9 'set default value
-            ' Int_ counts rows written, so the last valid row is Int_ - 1. A sweep whose start
-            ' lies above its stop leaves -1.
-            gGraphArrayMaxIndex = Int_ - 1 'Array start at 0
+            ' pointIndex counts rows written, so the last valid row is pointIndex - 1. A sweep whose
+            ' start lies above its stop leaves -1.
+            gGraphArrayMaxIndex = pointIndex - 1 'Array start at 0
         End If
 
         ' find actual bandwidth and phase margin
@@ -657,7 +657,7 @@ hell:
         ' arguments. The form is read only for the C3 list.
         On Error GoTo hell
 
-        Dim Ao As Single, gainA0 As Single, cp_s As String, Int_ As Integer
+        Dim Ao As Single, gainA0 As Single, c3_s As String, itemIndex As Integer
         Dim CP_tot_ As Single, KVCO_tot_ As Single, phiD As Single, phiV As Single
         Dim wo As Single, T1 As Single, t3 As Single, tTot1 As Single
 
@@ -690,26 +690,26 @@ hell:
         C3_ = t3 / R3_
 
         'find the index of the c3 value
-        Int_ = 2
+        itemIndex = 2
         ' The C3 list is taken in ascending order from item 1, and item 0 is never returned. A
         ' value above the last item maps to the last item and one below item 2 to item 1.
         ' Otherwise it maps to the largest item not above C3_.
-        cp_s = mainForm.c3_ComboBox.Items.Item(mainForm.c3_ComboBox.Items.Count - 1)
-        If C3_ > val2(cp_s) Then
+        c3_s = mainForm.c3_ComboBox.Items.Item(mainForm.c3_ComboBox.Items.Count - 1)
+        If C3_ > val2(c3_s) Then
             C3index_ = mainForm.c3_ComboBox.Items.Count - 1
         Else
-            cp_s = mainForm.c3_ComboBox.Items.Item(Int_)
-            If C3_ < val2(cp_s) Then
-                C3index_ = Int_ - 1
+            c3_s = mainForm.c3_ComboBox.Items.Item(itemIndex)
+            If C3_ < val2(c3_s) Then
+                C3index_ = itemIndex - 1
             Else
-                Int_ += 1
-                While Int_ <> mainForm.c3_ComboBox.Items.Count
-                    cp_s = mainForm.c3_ComboBox.Items.Item(Int_)
-                    If C3_ < val2(cp_s) Then
-                        C3index_ = Int_ - 1
+                itemIndex += 1
+                While itemIndex <> mainForm.c3_ComboBox.Items.Count
+                    c3_s = mainForm.c3_ComboBox.Items.Item(itemIndex)
+                    If C3_ < val2(c3_s) Then
+                        C3index_ = itemIndex - 1
                         Exit While
                     End If
-                    Int_ += 1
+                    itemIndex += 1
                 End While
             End If
         End If

@@ -108,28 +108,28 @@ Partial Public Class mSChartForm
                                     ' The selection is cleared first and then moved to the first
                                     ' curve still checked. This box is already unchecked, so it
                                     ' cannot be picked again.
-                                    changeComboBoxToTheNearest()
+                                    changeRadioButtonToTheNearest()
                                 End If
 
                                 actual_RadioButton1.Enabled = False
                             Case 2
                                 If (actual_RadioButton2.Checked = True) Then
                                     actual_RadioButton2.Checked = False
-                                    changeComboBoxToTheNearest()
+                                    changeRadioButtonToTheNearest()
                                 End If
 
                                 actual_RadioButton2.Enabled = False
                             Case 3
                                 If (actual_RadioButton3.Checked = True) Then
                                     actual_RadioButton3.Checked = False
-                                    changeComboBoxToTheNearest()
+                                    changeRadioButtonToTheNearest()
                                 End If
 
                                 actual_RadioButton3.Enabled = False
                             Case 4
                                 If (actual_RadioButton4.Checked = True) Then
                                     actual_RadioButton4.Checked = False
-                                    changeComboBoxToTheNearest()
+                                    changeRadioButtonToTheNearest()
                                 End If
 
 
@@ -137,13 +137,13 @@ Partial Public Class mSChartForm
                             Case 5
                                 If (actual_RadioButton5.Checked = True) Then
                                     actual_RadioButton5.Checked = False
-                                    changeComboBoxToTheNearest()
+                                    changeRadioButtonToTheNearest()
                                 End If
                                 actual_RadioButton5.Enabled = False
                             Case 6
                                 If (actual_RadioButton6.Checked = True) Then
                                     actual_RadioButton6.Checked = False
-                                    changeComboBoxToTheNearest()
+                                    changeRadioButtonToTheNearest()
 
                                 End If
                                 actual_RadioButton6.Enabled = False
@@ -176,37 +176,37 @@ Partial Public Class mSChartForm
                             Case 1
                                 If (previous_RadioButton1.Checked = True) Then
                                     previous_RadioButton1.Checked = False
-                                    changeComboBoxToTheNearest()
+                                    changeRadioButtonToTheNearest()
                                 End If
                                 previous_RadioButton1.Enabled = False
                             Case 2
                                 If (previous_RadioButton2.Checked = True) Then
                                     previous_RadioButton2.Checked = False
-                                    changeComboBoxToTheNearest()
+                                    changeRadioButtonToTheNearest()
                                 End If
                                 previous_RadioButton2.Enabled = False
                             Case 3
                                 If (previous_RadioButton3.Checked = True) Then
                                     previous_RadioButton3.Checked = False
-                                    changeComboBoxToTheNearest()
+                                    changeRadioButtonToTheNearest()
                                 End If
                                 previous_RadioButton3.Enabled = False
                             Case 4
                                 If (previous_RadioButton4.Checked = True) Then
                                     previous_RadioButton4.Checked = False
-                                    changeComboBoxToTheNearest()
+                                    changeRadioButtonToTheNearest()
                                 End If
                                 previous_RadioButton4.Enabled = False
                             Case 5
                                 If (previous_RadioButton5.Checked = True) Then
                                     previous_RadioButton5.Checked = False
-                                    changeComboBoxToTheNearest()
+                                    changeRadioButtonToTheNearest()
                                 End If
                                 previous_RadioButton5.Enabled = False
                             Case 6
                                 If (previous_RadioButton6.Checked = True) Then
                                     previous_RadioButton6.Checked = False
-                                    changeComboBoxToTheNearest()
+                                    changeRadioButtonToTheNearest()
                                 End If
                                 previous_RadioButton6.Enabled = False
                         End Select
@@ -343,7 +343,7 @@ Partial Public Class mSChartForm
     ''' Selects the radio button of the first checked curve. The search order is actual rows 1 to 6,
     ''' then previous rows 1 to 6. If nothing is checked, no radio button changes.
     ''' </summary>
-    Public Sub changeComboBoxToTheNearest()
+    Public Sub changeRadioButtonToTheNearest()
         If (Me.actual_CheckBox1.Checked = True) Then
             actual_RadioButton1.Checked = True
         Else

@@ -367,7 +367,7 @@ CMF_OPEN_Exit:
 
     End Sub
 
-    Private Sub LowerLimitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowerLimitToolStripMenuItem.Click
+    Private Sub LowerLimitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowerLimitToolStripMenuItem.Click
         Dim cFrame As New ConfigurationFrame
 
         cFrame.configurationTextBox.Text = DisplaySingle(4, gFStart)
@@ -380,7 +380,7 @@ CMF_OPEN_Exit:
         HandleFreqsOutOfOrder()
     End Sub
 
-    Private Sub UpperLimitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpperLimitToolStripMenuItem.Click
+    Private Sub UpperLimitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpperLimitToolStripMenuItem.Click
         Dim cFrame As New ConfigurationFrame
 
         cFrame.configurationLabel.Text = "Enter Upper graphing frequency (Hz)"

@@ -7,20 +7,20 @@ Partial Public Class mainForm
         ' Both indexes must be set, since Items.Item(-1) throws. And evaluates both sides here,
         ' which only reads two properties.
         If Me.r3_ComboBox.SelectedIndex > -1 And Me.c3_ComboBox.SelectedIndex > -1 Then
-            Dim ss3 As String
-            Dim srr3 As String
+            Dim sC3 As String
+            Dim sR3 As String
 
             ' Nothing is recomputed until gamma_TextBox and t3Tot1_TextBox both parse as nonzero.
             If val2(Me.gamma_TextBox.Text) <> 0 And val2(Me.t3Tot1_TextBox.Text) <> 0 Then
-                srr3 = Me.r3_ComboBox.Items.Item(Me.r3_ComboBox.SelectedIndex)
-                ss3 = Me.c3_ComboBox.Items.Item(Me.c3_ComboBox.SelectedIndex)
+                sR3 = Me.r3_ComboBox.Items.Item(Me.r3_ComboBox.SelectedIndex)
+                sC3 = Me.c3_ComboBox.Items.Item(Me.c3_ComboBox.SelectedIndex)
                 ' Corner frequency of the R3-C3 pole, 1/(2*pi*R3*C3). R3 = 1000 and C3 = 1e-9 give
                 ' about 159155.
-                Me.order3BW_TextBox.Text = DisplaySingle(4&, 1 / (2 * PI * val2(srr3) * val2(ss3)))
+                Me.order3BW_TextBox.Text = DisplaySingle(4&, 1 / (2 * PI * val2(sR3) * val2(sC3)))
                 ' Attenuation of the R3-C3 pole at the PFD frequency, as a positive dB figure:
                 ' 20*log10(sqrt((2*pi*f*R3*C3)^2 + 1)). With val2 giving f = 1e6, R3 = 1000 and C3
                 ' = 1e-9, the product is 6.283 and the result is about 16.07 dB.
-                Me.attenuation_TextBox.Text = DisplaySingle(4&, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(srr3) * val2(ss3)) ^ 2 + 1)))
+                Me.attenuation_TextBox.Text = DisplaySingle(4&, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(sR3) * val2(sC3)) ^ 2 + 1)))
             End If
         End If
 
@@ -94,14 +94,14 @@ Partial Public Class mainForm
 
     Private Sub c3_ComboBox_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles c3_ComboBox.SelectedIndexChanged
         If Me.r3_ComboBox.SelectedIndex > -1 And Me.c3_ComboBox.SelectedIndex > -1 Then
-            Dim ss3 As String
-            Dim srr3 As String
+            Dim sC3 As String
+            Dim sR3 As String
 
             If val2(Me.gamma_TextBox.Text) <> 0 And val2(Me.t3Tot1_TextBox.Text) <> 0 Then
-                srr3 = Me.r3_ComboBox.Items.Item(Me.r3_ComboBox.SelectedIndex)
-                ss3 = Me.c3_ComboBox.Items.Item(Me.c3_ComboBox.SelectedIndex)
-                Me.order3BW_TextBox.Text = DisplaySingle(4&, 1 / (2 * PI * val2(srr3) * val2(ss3)))
-                Me.attenuation_TextBox.Text = DisplaySingle(4&, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(srr3) * val2(ss3)) ^ 2 + 1)))
+                sR3 = Me.r3_ComboBox.Items.Item(Me.r3_ComboBox.SelectedIndex)
+                sC3 = Me.c3_ComboBox.Items.Item(Me.c3_ComboBox.SelectedIndex)
+                Me.order3BW_TextBox.Text = DisplaySingle(4&, 1 / (2 * PI * val2(sR3) * val2(sC3)))
+                Me.attenuation_TextBox.Text = DisplaySingle(4&, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(sR3) * val2(sC3)) ^ 2 + 1)))
             End If
         End If
 
@@ -174,11 +174,11 @@ Partial Public Class mainForm
         Dim r3 As Single
         Dim selected_c3_index As Single
 
-        Dim s_kVCO As String
+        Dim s_currentCP As String
         ' This throws when no currentCP_ComboBox item is selected, since SelectedIndex is -1.
-        s_kVCO = Me.currentCP_ComboBox.Items.Item(Me.currentCP_ComboBox.SelectedIndex)
-        Dim s_cVCO As String
-        s_cVCO = Me.c3_TextBox.Text
+        s_currentCP = Me.currentCP_ComboBox.Items.Item(Me.currentCP_ComboBox.SelectedIndex)
+        Dim s_c3 As String
+        s_c3 = Me.c3_TextBox.Text
 
         'Validate main parameters
         If (ValidateNotRCs() = True) Then
@@ -186,9 +186,9 @@ Partial Public Class mainForm
             ' When checked, SuggestRCs fills the text boxes and combos below. When unchecked, only
             ' SuggestInternalRCs runs.
             If (Me.externalLoop_CheckBox.CheckState = CheckState.Checked) Then 'If control internal compute RC
-                SuggestRCs(val2(s_kVCO), val2(Me.currentCPMargin_TextBox.Text), val2(Me.kVCO_TextBox.Text), val2(Me.kVCOMargin_TextBox.Text), val2(Me.loopBW_TextBox.Text), _
+                SuggestRCs(val2(s_currentCP), val2(Me.currentCPMargin_TextBox.Text), val2(Me.kVCO_TextBox.Text), val2(Me.kVCOMargin_TextBox.Text), val2(Me.loopBW_TextBox.Text), _
                     val2(Me.gamma_TextBox.Text), val2(Me.t3Tot1_TextBox.Text), CLng(Val(Me.n_TextBox.Text)), CLng(Val(Me.p_TextBox.Text)), _
-                    val2(s_cVCO), val2(Me.phaseMargin_TextBox.Text), c1, c2, c3, r2, r3, selected_c3_index)
+                    val2(s_c3), val2(Me.phaseMargin_TextBox.Text), c1, c2, c3, r2, r3, selected_c3_index)
                 ' Rounding to standard values happens before display, so the boxes show the
                 ' rounded parts.
                 If (standardRC_CheckBox.Checked = True) Then
@@ -412,22 +412,22 @@ Partial Public Class mainForm
     ''' <summary>
     ''' Any nonzero value, not only 1, gives True.
     ''' </summary>
-    Public Function ZeroOneTwoBool(ZeroOrOne As Long) As Boolean
+    Public Function ZeroOneToBool(ZeroOrOne As Long) As Boolean
         If ZeroOrOne = 0 Then
-            ZeroOneTwoBool = False
+            ZeroOneToBool = False
         Else
-            ZeroOneTwoBool = True
+            ZeroOneToBool = True
         End If
     End Function
 
     ''' <summary>
     ''' Writes True as "1" and False as "0".
     ''' </summary>
-    Public Function BTwo0or1(bol As Boolean) As String
+    Public Function BoolToZeroOrOne(bol As Boolean) As String
         If bol = True Then
-            BTwo0or1 = "1"
+            BoolToZeroOrOne = "1"
         Else
-            BTwo0or1 = "0"
+            BoolToZeroOrOne = "0"
         End If
     End Function
 

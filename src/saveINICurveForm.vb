@@ -82,8 +82,8 @@ Public Class saveINICurveForm
                     ' Cleared first so that a repeated save replaces the trace instead of
                     ' appending to it.
                     mSChartFunctions.myCharts(i).mSChart.Series(20).Points.Clear()
-                    For test1 = 0 To thirdGraph_length - 1
-                        mSChartFunctions.myCharts(i).mSChart.Series(20).Points.AddXY(thirdGraph_X(test1), thirdGraph_Y(test1))
+                    For pointIndex = 0 To thirdGraph_length - 1
+                        mSChartFunctions.myCharts(i).mSChart.Series(20).Points.AddXY(thirdGraph_X(pointIndex), thirdGraph_Y(pointIndex))
                     Next
                     mSChartFunctions.myCharts(i).curve3_CheckBox.Visible = True
                     mSChartFunctions.myCharts(i).mSChart.Series(20).Enabled = True
