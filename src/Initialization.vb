@@ -33,7 +33,7 @@ Module Initialization
     Public Const PI As Double = 3.14159265358979
     Public Const gGRAPH_FILTER_TRANSFER As Integer = 0
     ''' <summary>
-    ''' Highest point index. The graph arrays below are dimensioned 0 To 1999 to match, so
+    ''' Highest point index. The graph arrays below are dimensioned 0 To gMAX_GI_INDEX, so
     ''' gGraphArrayMaxIndex must not exceed 2000.
     ''' </summary>
     Public Const gMAX_GI_INDEX As Integer = 1999
@@ -49,10 +49,10 @@ Module Initialization
     ''' First index is the point, second the trace. The 10 traces line up with the headings, show
     ''' flags and colours at the same index.
     ''' </summary>
-    Public gGraphArrayX(0 To 1999, 0 To 9) As Single 'array of timing diagram X values x = 0..gGraphArrayMaxIndex -1; c =  0..gGraphArrayMaxSignalIndex - 1
-    Public gGraphArrayY(0 To 1999, 0 To 9) As Single 'array of timing diagram Y values
-    Public gGraphArrayX_Prev(0 To 1999, 0 To 9) As Single 'array of timing diagrams X axis Prev
-    Public gGraphArrayY_Prev(0 To 1999, 0 To 9) As Single 'array of timing diagrams Y axis Prev
+    Public gGraphArrayX(0 To gMAX_GI_INDEX, 0 To 9) As Single 'array of timing diagram X values x = 0..gGraphArrayMaxIndex -1; c =  0..gGraphArrayMaxSignalIndex - 1
+    Public gGraphArrayY(0 To gMAX_GI_INDEX, 0 To 9) As Single 'array of timing diagram Y values
+    Public gGraphArrayX_Prev(0 To gMAX_GI_INDEX, 0 To 9) As Single 'array of timing diagrams X axis Prev
+    Public gGraphArrayY_Prev(0 To gMAX_GI_INDEX, 0 To 9) As Single 'array of timing diagrams Y axis Prev
 
     Public thirdGraph_length As Single
     Public thirdGraph_X As New List(Of Single)

@@ -65,7 +65,7 @@ Module MathFunctions
         tTot1 = gamma / (wo ^ 2 * (T1 + t3))
         ' Charge pump gain per radian of phase error: 1 mA gives about 159 µA/rad.
         phiD = CPcurrent / 6.28318530717958
-        phiV = KVCO * 2 * 3.14159265358979
+        phiV = KVCO * 2 * PI
         ' Ao is the value that makes the low-noise open-loop magnitude exactly 1 (0 dB) at wo. Put
         ' s = wo into the low-noise filter, VCO and divider terms, set |T| = 1, and this
         ' expression follows. SuggestRCs splits it so that C1 + C2 = Ao.
@@ -117,7 +117,7 @@ Module MathFunctions
                 w = 10 ^ logF
                 gGraphArrayX(pointIndex, graphIndex) = w
 
-                w = w * 2 * 3.14159265358979
+                w = w * 2 * PI
 
                 ' Checked: the filter is modelled from the C1, C2, R2, R3 and C3 values.
                 ' Unchecked: it is built from T1, t3, tTot1 and Ao, and the component values play
@@ -246,7 +246,7 @@ hell:
         wantedP = 1.0#
         Do 'find suitable range
             wantedP = wantedP * 10
-            Ftheta = (wantedPhaseMARGIN * 3.14159265358979 / 180.0# - Math.Atan(gamma / (xLoop * wantedP * (1 + ratio_t3t1))) + Math.Atan(xLoop * wantedP) + Math.Atan(xLoop * wantedP * ratio_t3t1))
+            Ftheta = (wantedPhaseMARGIN * PI / 180.0# - Math.Atan(gamma / (xLoop * wantedP * (1 + ratio_t3t1))) + Math.Atan(xLoop * wantedP) + Math.Atan(xLoop * wantedP * ratio_t3t1))
 
         Loop Until Ftheta >= 0
 
@@ -258,7 +258,7 @@ hell:
             xhigh = wantedP
             wantedP = wantedP / 10
             xlow = Ftheta
-            Ftheta = (wantedPhaseMARGIN * 3.14159265358979 / 180.0# - Math.Atan(gamma / (xLoop * wantedP * (1 + ratio_t3t1))) + Math.Atan(xLoop * wantedP) + Math.Atan(xLoop * wantedP * ratio_t3t1))
+            Ftheta = (wantedPhaseMARGIN * PI / 180.0# - Math.Atan(gamma / (xLoop * wantedP * (1 + ratio_t3t1))) + Math.Atan(xLoop * wantedP) + Math.Atan(xLoop * wantedP * ratio_t3t1))
         Loop Until Ftheta <= 0 And xlow >= 0
 
         ' wantedP is now the decade with Ftheta <= 0 and xhigh the one above it with Ftheta >= 0,
@@ -271,7 +271,7 @@ hell:
         While x_mid <> xlow And x_mid <> xhigh
             ' There is no tolerance. The loop runs until the midpoint can no longer be told apart
             ' from an end in Single precision, about 24 halvings of one decade.
-            Ftheta = (wantedPhaseMARGIN * 3.14159265358979 / 180.0# - Math.Atan(gamma / (xLoop * x_mid * (1 + ratio_t3t1))) + Math.Atan(xLoop * x_mid) + Math.Atan(xLoop * x_mid * ratio_t3t1))
+            Ftheta = (wantedPhaseMARGIN * PI / 180.0# - Math.Atan(gamma / (xLoop * x_mid * (1 + ratio_t3t1))) + Math.Atan(xLoop * x_mid) + Math.Atan(xLoop * x_mid * ratio_t3t1))
             ' Ftheta at or below zero means the root is above x_mid, so the lower end moves up.
             If Ftheta <= 0 Then
                 xlow = x_mid
@@ -311,7 +311,7 @@ hell:
 
         Do 'find suitable range
             wantedP = wantedP * 10
-            Ftheta = (Pm_ * 3.14159265358979 / 180.0# - Math.Atan(Gamma_ / (xLoop * wantedP * (1 + t31_))) + Math.Atan(xLoop * wantedP) + Math.Atan(xLoop * wantedP * t31_))
+            Ftheta = (Pm_ * PI / 180.0# - Math.Atan(Gamma_ / (xLoop * wantedP * (1 + t31_))) + Math.Atan(xLoop * wantedP) + Math.Atan(xLoop * wantedP * t31_))
 
         Loop Until Ftheta >= 0
 
@@ -321,7 +321,7 @@ hell:
             xhigh = wantedP
             wantedP = wantedP / 10
             xlow = Ftheta
-            Ftheta = (Pm_ * 3.14159265358979 / 180.0# - Math.Atan(Gamma_ / (xLoop * wantedP * (1 + t31_))) + Math.Atan(xLoop * wantedP) + Math.Atan(xLoop * wantedP * t31_))
+            Ftheta = (Pm_ * PI / 180.0# - Math.Atan(Gamma_ / (xLoop * wantedP * (1 + t31_))) + Math.Atan(xLoop * wantedP) + Math.Atan(xLoop * wantedP * t31_))
         Loop Until Ftheta <= 0 And xlow >= 0
 
         xlow = wantedP
@@ -330,7 +330,7 @@ hell:
 
         'main loop
         While x_mid <> xlow And x_mid <> xhigh
-            Ftheta = (Pm_ * 3.14159265358979 / 180.0# - Math.Atan(Gamma_ / (xLoop * x_mid * (1 + t31_))) + Math.Atan(xLoop * x_mid) + Math.Atan(xLoop * x_mid * t31_))
+            Ftheta = (Pm_ * PI / 180.0# - Math.Atan(Gamma_ / (xLoop * x_mid * (1 + t31_))) + Math.Atan(xLoop * x_mid) + Math.Atan(xLoop * x_mid * t31_))
             If Ftheta <= 0 Then
                 xlow = x_mid
             Else
@@ -522,7 +522,7 @@ hell:
         t3 = T1 * t3OverT1
         tTot1 = gamma / (wo ^ 2 * (T1 + t3))
         phiD = CPcurrent / 6.28318530717958
-        phiV = KVCO * 2 * 3.14159265358979
+        phiV = KVCO * 2 * PI
         Ao = phiD * phiV * gainA0 / (n * p * wo ^ 2) * Math.Sqrt( _
             (1.0# + wo ^ 2 * tTot1 ^ 2) / _
             ((1.0# + wo ^ 2 * T1 ^ 2) * _
@@ -604,7 +604,7 @@ hell:
         t3 = T1 * t3OverT1
         tTot1 = gamma / (wo ^ 2 * (T1 + t3))
         phiD = CP_tot_ / 6.28318530717958
-        phiV = KVCO_tot_ * 2 * 3.14159265358979
+        phiV = KVCO_tot_ * 2 * PI
 
         Ao = phiD * phiV * gainA0 / (n_ * p_ * wo ^ 2) * Math.Sqrt( _
         (1.0# + wo ^ 2 * tTot1 ^ 2) / _
@@ -669,7 +669,7 @@ hell:
         t3 = T1 * t31_
         tTot1 = Gamma_ / (wo ^ 2 * (T1 + t3))
         phiD = CP_tot_ / 6.28318530717958
-        phiV = KVCO_tot_ * 2 * 3.14159265358979
+        phiV = KVCO_tot_ * 2 * PI
         Ao = phiD * phiV * gainA0 / (n_ * p_ * wo ^ 2) * Math.Sqrt((1.0# + wo ^ 2 * tTot1 ^ 2) / ((1.0# + wo ^ 2 * T1 ^ 2) * (1.0# + wo ^ 2 * t3 ^ 2)))
 
         'compute c1 and c2
@@ -1058,12 +1058,12 @@ hell:
             mainForm.c3_ComboBox.SelectedIndex = C3_i
             mainForm.r2_ComboBox.SelectedIndex = R2_i
             mainForm.r3_ComboBox.SelectedIndex = R3_i
-            mainForm.gamma_TextBox.Text = DisplaySingle(4, gamma_)
+            mainForm.gamma_TextBox.Text = DisplaySingle(gDISP_PRECISION, gamma_)
             mainForm.currentCP_ComboBox.SelectedIndex = CP_index
-            mainForm.phaseMargin_TextBox.Text = DisplaySingle(4, Pm_)
-            mainForm.loopBW_TextBox.Text = DisplaySingle(4, bwFound)
-            mainForm.attenuation_TextBox.Text = DisplaySingle(4, CSng(attenuation))
-            mainForm.order3BW_TextBox.Text = DisplaySingle(4, order3BW)
+            mainForm.phaseMargin_TextBox.Text = DisplaySingle(gDISP_PRECISION, Pm_)
+            mainForm.loopBW_TextBox.Text = DisplaySingle(gDISP_PRECISION, bwFound)
+            mainForm.attenuation_TextBox.Text = DisplaySingle(gDISP_PRECISION, CSng(attenuation))
+            mainForm.order3BW_TextBox.Text = DisplaySingle(gDISP_PRECISION, order3BW)
         End If
 
         Exit Sub

@@ -552,7 +552,7 @@ Partial Public Class mSChartForm
 
         ' Always copies all 2000 rows, 0 to 1999, whatever gGraphArrayMaxIndex is. For Gvco the
         ' five companion curves 4 to 8 are copied with it, so they stay in step.
-        For j = 0 To 1999
+        For j = 0 To gMAX_GI_INDEX
             gGraphArrayX_Prev(j, myLabelIndex) = gGraphArrayX(j, myLabelIndex)
             gGraphArrayY_Prev(j, myLabelIndex) = gGraphArrayY(j, myLabelIndex)
             If myLabelIndex = 3 Then    'gvco

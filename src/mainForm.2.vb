@@ -19,11 +19,11 @@ Partial Public Class mainForm
 
         gstrFullFileName = ""
         gbModified = False
-        Me.Text = "CalteZa PLL Loop Filter Simulator"
+        Me.Text = gstrMAIN_TITLE
 
         'initialize graph limit menu controls
-        LowerLimitToolStripMenuItem.Text = "Lower is " & DisplaySingle(4, gFStart) & " Hz."
-        UpperLimitToolStripMenuItem.Text = "Upper is " & DisplaySingle(4, gFStop) & " Hz."
+        LowerLimitToolStripMenuItem.Text = "Lower is " & DisplaySingle(gDISP_PRECISION, gFStart) & " Hz."
+        UpperLimitToolStripMenuItem.Text = "Upper is " & DisplaySingle(gDISP_PRECISION, gFStop) & " Hz."
 
         gstrGUI_Freq_KeyPress = "Ref"
         gbEnableModified = True
@@ -35,17 +35,17 @@ Partial Public Class mainForm
             program_Initialized = True
             ' Derived frequencies: PFD input is reference/R, PFD is VCO/(N*P), output is VCO/(P*M),
             ' as in the frequency handlers; a 100 MHz reference with R of 4 gives 25 MHz.
-            pFDInFreq_TextBox.Text = DisplaySingle(4, (val2(refFreq_TextBox.Text) / Val(r_TextBox.Text)))
-            pFDFreq_TextBox.Text = DisplaySingle(4, (val2(vCOFreq_TextBox.Text) / Val(n_TextBox.Text) / Val(p_TextBox.Text)))
-            outFreq_TextBox.Text = DisplaySingle(4, val2(vCOFreq_TextBox.Text) / Val(p_TextBox.Text) / Val(m_TextBox.Text))
+            pFDInFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, (val2(refFreq_TextBox.Text) / Val(r_TextBox.Text)))
+            pFDFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, (val2(vCOFreq_TextBox.Text) / Val(n_TextBox.Text) / Val(p_TextBox.Text)))
+            outFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(vCOFreq_TextBox.Text) / Val(p_TextBox.Text) / Val(m_TextBox.Text))
 
             ' Loading the defaults is not a user edit, so the flag is cleared after OpenFile.
             gbModified = False
             cap(gbModified)
 
             'initialize graph limit menu controls
-            LowerLimitToolStripMenuItem.Text = "Lower is " & DisplaySingle(4, gFStart) & " Hz..."
-            UpperLimitToolStripMenuItem.Text = "Upper is " & DisplaySingle(4, gFStop) & " Hz..."
+            LowerLimitToolStripMenuItem.Text = "Lower is " & DisplaySingle(gDISP_PRECISION, gFStart) & " Hz..."
+            UpperLimitToolStripMenuItem.Text = "Upper is " & DisplaySingle(gDISP_PRECISION, gFStop) & " Hz..."
 
             'doing calculations after everything is loaded
             Calculate(-1)
@@ -59,13 +59,13 @@ Partial Public Class mainForm
 
                 'set to findings
                 phaseMargin_TextBox.Text = gPMactual
-                loopBW_TextBox.Text = DisplaySingle(4, gBWactual)
+                loopBW_TextBox.Text = DisplaySingle(gDISP_PRECISION, gBWactual)
                 ' Corner frequency of the R3/C3 pole, 1/(2πRC); R of 1000 and C of 1e-9 give about
                 ' 159155.
-                order3BW_TextBox.Text = DisplaySingle(4, 1 / (2 * Math.PI * val2(strRTemp) * val2(strCTemp)))
+                order3BW_TextBox.Text = DisplaySingle(gDISP_PRECISION, 1 / (2 * Math.PI * val2(strRTemp) * val2(strCTemp)))
                 ' Attenuation in dB of the R3/C3 pole at the PFD frequency, given as a positive
                 ' number; when 2·π·f·R·C is 1 the gain is 1/√2 and this shows about 3.01.
-                attenuation_TextBox.Text = DisplaySingle(4, -20 * log10(1 / Math.Sqrt((2 * Math.PI * val2(pFDFreq_TextBox.Text) * val2(strRTemp) * val2(strCTemp)) ^ 2 + 1)))
+                attenuation_TextBox.Text = DisplaySingle(gDISP_PRECISION, -20 * log10(1 / Math.Sqrt((2 * Math.PI * val2(pFDFreq_TextBox.Text) * val2(strRTemp) * val2(strCTemp)) ^ 2 + 1)))
             End If
         Else
             MessageBox.Show("INI File could not be loaded properly.")
@@ -83,8 +83,8 @@ Partial Public Class mainForm
             cap(gbModified)
 
             'initialize graph limit menu controls
-            LowerLimitToolStripMenuItem.Text = "Lower is " & DisplaySingle(4, gFStart) & " Hz."
-            UpperLimitToolStripMenuItem.Text = "Upper is " & DisplaySingle(4, gFStop) & " Hz."
+            LowerLimitToolStripMenuItem.Text = "Lower is " & DisplaySingle(gDISP_PRECISION, gFStart) & " Hz."
+            UpperLimitToolStripMenuItem.Text = "Upper is " & DisplaySingle(gDISP_PRECISION, gFStop) & " Hz."
         End If
 
 
@@ -118,8 +118,8 @@ Partial Public Class mainForm
         OpenFile()
         gbModified = True
         cap(gbModified)
-        LowerLimitToolStripMenuItem.Text = "Lower is " & DisplaySingle(4, gFStart) & " Hz..."
-        UpperLimitToolStripMenuItem.Text = "Upper is " & DisplaySingle(4, gFStop) & " Hz..."
+        LowerLimitToolStripMenuItem.Text = "Lower is " & DisplaySingle(gDISP_PRECISION, gFStart) & " Hz..."
+        UpperLimitToolStripMenuItem.Text = "Upper is " & DisplaySingle(gDISP_PRECISION, gFStop) & " Hz..."
 
         Exit Sub
 

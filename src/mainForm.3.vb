@@ -62,15 +62,15 @@ Partial Public Class mainForm
                         Case "C1"
                             ' A non-numeric parameter raises an error here and jumps to
                             ' FileNotFound, leaving the entries read so far applied.
-                            c1_TextBox.Text = DisplaySingle(4, CSng(strEntriesParam))
+                            c1_TextBox.Text = DisplaySingle(gDISP_PRECISION, CSng(strEntriesParam))
                         Case "C2"
-                            c2_TextBox.Text = DisplaySingle(4, CSng(strEntriesParam))
+                            c2_TextBox.Text = DisplaySingle(gDISP_PRECISION, CSng(strEntriesParam))
                         Case "R2"
-                            r2_TextBox.Text = DisplaySingle(4, CSng(strEntriesParam))
+                            r2_TextBox.Text = DisplaySingle(gDISP_PRECISION, CSng(strEntriesParam))
                         Case "R3"
-                            r3_TextBox.Text = DisplaySingle(4, CSng(strEntriesParam))
+                            r3_TextBox.Text = DisplaySingle(gDISP_PRECISION, CSng(strEntriesParam))
                         Case "C3"
-                            c3_TextBox.Text = DisplaySingle(4, CSng(strEntriesParam))
+                            c3_TextBox.Text = DisplaySingle(gDISP_PRECISION, CSng(strEntriesParam))
                         Case "FREF"
                             refFreq_TextBox.Text = strEntriesParam
                         Case "ICP"
@@ -203,7 +203,7 @@ Partial Public Class mainForm
         ' strBuffer still holds the offending line, because the loop ends right after reading it.
         If bIllegalFileContents Then
             'display a warning message and continue
-            MsgBox("File error " & "(" & strBuffer & ")", MsgBoxStyle.Critical, "SELRAZO Loop Filter Simulator")
+            MsgBox("File error " & "(" & strBuffer & ")", MsgBoxStyle.Critical, gstrDLG_TITLE)
             Exit Sub
         End If
         Exit Sub
@@ -268,8 +268,8 @@ FileNotFound:
         PrintLine(1, "PDIVIDER=" & p_TextBox.Text())
         PrintLine(1, "MDIVIDER=" & m_TextBox.Text())
         ' This text is read back with val2, so the DisplaySingle output must stay parsable by it.
-        PrintLine(1, "STARTFREQ=" & DisplaySingle(4, gFStart))
-        PrintLine(1, "STOPFREQ=" & DisplaySingle(4, gFStop))
+        PrintLine(1, "STARTFREQ=" & DisplaySingle(gDISP_PRECISION, gFStart))
+        PrintLine(1, "STOPFREQ=" & DisplaySingle(gDISP_PRECISION, gFStop))
         PrintLine(1, "CPTOL=" & currentCPMargin_TextBox.Text())
         PrintLine(1, "KVTOL=" & kVCOMargin_TextBox.Text())
         PrintLine(1, "C1TOL=" & c1Tol_TextBox.Text())
@@ -279,7 +279,7 @@ FileNotFound:
         PrintLine(1, "R3TOL=" & r3Tol_TextBox.Text())
         PrintLine(1, "Gamma=" & gamma_TextBox.Text())
         PrintLine(1, "T31=" & t3Tot1_TextBox.Text())
-        PrintLine(1, "Ao=" & DisplaySingle(4, gAo))
+        PrintLine(1, "Ao=" & DisplaySingle(gDISP_PRECISION, gAo))
 
         'save the third Graph
         Dim i As Integer
@@ -370,11 +370,11 @@ CMF_OPEN_Exit:
     Private Sub LowerLimitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LowerLimitToolStripMenuItem.Click
         Dim cFrame As New ConfigurationFrame
 
-        cFrame.configurationTextBox.Text = DisplaySingle(4, gFStart)
+        cFrame.configurationTextBox.Text = DisplaySingle(gDISP_PRECISION, gFStart)
 
         cFrame.ShowDialog()
 
-        LowerLimitToolStripMenuItem.Text = "Lower is " & DisplaySingle(4, gFStart) & " Hz."
+        LowerLimitToolStripMenuItem.Text = "Lower is " & DisplaySingle(gDISP_PRECISION, gFStart) & " Hz."
 
         ' This restores an ascending range if the new limit crossed the other one.
         HandleFreqsOutOfOrder()
@@ -384,11 +384,11 @@ CMF_OPEN_Exit:
         Dim cFrame As New ConfigurationFrame
 
         cFrame.configurationLabel.Text = "Enter Upper graphing frequency (Hz)"
-        cFrame.configurationTextBox.Text = DisplaySingle(4, gFStop)
+        cFrame.configurationTextBox.Text = DisplaySingle(gDISP_PRECISION, gFStop)
 
         cFrame.ShowDialog()
 
-        UpperLimitToolStripMenuItem.Text = "Upper is " & DisplaySingle(4, gFStop) & " Hz."
+        UpperLimitToolStripMenuItem.Text = "Upper is " & DisplaySingle(gDISP_PRECISION, gFStop) & " Hz."
 
         HandleFreqsOutOfOrder()
 
@@ -401,8 +401,8 @@ CMF_OPEN_Exit:
             result = gFStart
             gFStart = gFStop
             gFStop = result
-            LowerLimitToolStripMenuItem.Text = "Lower is " & DisplaySingle(4, gFStart) & " Hz."
-            UpperLimitToolStripMenuItem.Text = "Upper is " & DisplaySingle(4, gFStop) & " Hz."
+            LowerLimitToolStripMenuItem.Text = "Lower is " & DisplaySingle(gDISP_PRECISION, gFStart) & " Hz."
+            UpperLimitToolStripMenuItem.Text = "Upper is " & DisplaySingle(gDISP_PRECISION, gFStop) & " Hz."
         End If
     End Sub
 
@@ -437,7 +437,7 @@ CMF_OPEN_Exit:
 
         'Handle error opening the help file
 GraphError:
-        MsgBox("Cant open HelpContent.pdf", MsgBoxStyle.Exclamation, "SELRAZO Loop Filter Simulator")
+        MsgBox("Cant open HelpContent.pdf", MsgBoxStyle.Exclamation, gstrDLG_TITLE)
 
     End Sub
 
@@ -463,12 +463,12 @@ GraphError:
 
             ' For example, with FREF 10000000 and R 2, this gives 5000000. Val returns a Double,
             ' so an empty or zero divider gives Infinity or NaN rather than an error.
-            pFDInFreq_TextBox.Text = DisplaySingle(4, val2(refFreq_TextBox.Text) / Val(r_TextBox.Text))
-            pFDFreq_TextBox.Text = DisplaySingle(4, val2(refFreq_TextBox.Text) / Val(r_TextBox.Text))
+            pFDInFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(refFreq_TextBox.Text) / Val(r_TextBox.Text))
+            pFDFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(refFreq_TextBox.Text) / Val(r_TextBox.Text))
             ' This is FREF*N*P/R, for example 10000000*100*1/2 = 500000000.
-            vCOFreq_TextBox.Text = DisplaySingle(4, val2(refFreq_TextBox.Text) * Val(n_TextBox.Text) * Val(p_TextBox.Text) / Val(r_TextBox.Text))
+            vCOFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(refFreq_TextBox.Text) * Val(n_TextBox.Text) * Val(p_TextBox.Text) / Val(r_TextBox.Text))
             ' This is FREF*N/R/M, for example 10000000*100/2/4 = 125000000.
-            outFreq_TextBox.Text = DisplaySingle(4, val2(refFreq_TextBox.Text) * Val(n_TextBox.Text) / Val(r_TextBox.Text) / Val(m_TextBox.Text))
+            outFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(refFreq_TextBox.Text) * Val(n_TextBox.Text) / Val(r_TextBox.Text) / Val(m_TextBox.Text))
 
             gbModified = gbEnableModified
 

@@ -17,7 +17,7 @@ Partial Public Class mainForm
             ' frequency. For example, f = 1e6, R3 = 1e3 and C3 = 1e-9 give 2*pi, about 6.283, and
             ' that gives about 16.07 dB. It is skipped when any factor is zero. It sits above the
             ' guard, so it also runs when another box rewrites this one.
-            If val2(r3_TextBox.Text) <> 0 And val2(c3_TextBox.Text) <> 0 And val2(pFDFreq_TextBox.Text) <> 0 Then attenuation_TextBox.Text = DisplaySingle(4, -20 * log10(1 / Sqrt((2 * PI * val2(pFDFreq_TextBox.Text) * val2(r3_TextBox.Text) * val2(c3_TextBox.Text)) ^ 2 + 1)))
+            If val2(r3_TextBox.Text) <> 0 And val2(c3_TextBox.Text) <> 0 And val2(pFDFreq_TextBox.Text) <> 0 Then attenuation_TextBox.Text = DisplaySingle(gDISP_PRECISION, -20 * log10(1 / Sqrt((2 * PI * val2(pFDFreq_TextBox.Text) * val2(r3_TextBox.Text) * val2(c3_TextBox.Text)) ^ 2 + 1)))
 
             ' Only an edit typed into this box passes this guard. Setting the other frequency
             ' boxes below raises their TextChanged, and those handlers exit at their own guard
@@ -26,9 +26,9 @@ Partial Public Class mainForm
             ' The forward relations are ref = pfd*R, vco = pfd*N*P and out = vco/(P*M) = pfd*N/M.
             ' For example, pfd = 1e6, R = 10, N = 100, P = 1 and M = 2 give ref = 10e6, vco =
             ' 100e6 and out = 50e6.
-            refFreq_TextBox.Text = DisplaySingle(4, val2(pFDFreq_TextBox.Text) * Val(r_TextBox.Text))
-            vCOFreq_TextBox.Text = DisplaySingle(4, val2(pFDFreq_TextBox.Text) * Val(n_TextBox.Text) * Val(p_TextBox.Text))
-            outFreq_TextBox.Text = DisplaySingle(4, val2(pFDFreq_TextBox.Text) * Val(n_TextBox.Text) / Val(m_TextBox.Text))
+            refFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(pFDFreq_TextBox.Text) * Val(r_TextBox.Text))
+            vCOFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(pFDFreq_TextBox.Text) * Val(n_TextBox.Text) * Val(p_TextBox.Text))
+            outFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(pFDFreq_TextBox.Text) * Val(n_TextBox.Text) / Val(m_TextBox.Text))
             ' The modified flag takes gbEnableModified rather than True, so while that value is
             ' False an edit leaves the design unmarked.
             gbModified = gbEnableModified
@@ -60,9 +60,9 @@ Partial Public Class mainForm
             ' box is replaced.
             If (vCOFreq_TextBox.Text = "") Then vCOFreq_TextBox.Text = "1"
 
-            refFreq_TextBox.Text = DisplaySingle(4, val2(vCOFreq_TextBox.Text) * Val(r_TextBox.Text) / Val(n_TextBox.Text) / Val(p_TextBox.Text))
-            pFDFreq_TextBox.Text = DisplaySingle(4, val2(vCOFreq_TextBox.Text) / Val(n_TextBox.Text) / Val(p_TextBox.Text))
-            outFreq_TextBox.Text = DisplaySingle(4, val2(vCOFreq_TextBox.Text) / Val(p_TextBox.Text) / Val(m_TextBox.Text))
+            refFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(vCOFreq_TextBox.Text) * Val(r_TextBox.Text) / Val(n_TextBox.Text) / Val(p_TextBox.Text))
+            pFDFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(vCOFreq_TextBox.Text) / Val(n_TextBox.Text) / Val(p_TextBox.Text))
+            outFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(vCOFreq_TextBox.Text) / Val(p_TextBox.Text) / Val(m_TextBox.Text))
             gbModified = gbEnableModified
 
             Call cap(gbModified)
@@ -84,9 +84,9 @@ Partial Public Class mainForm
 
             ' The inverse of out = vco/(P*M) = pfd*N/M: ref = out*M*R/N, pfd = out*M/N and
             ' vco = out*P*M, since the VCO feeds both P and M before the output.
-            refFreq_TextBox.Text = DisplaySingle(4, val2(outFreq_TextBox.Text) * Val(r_TextBox.Text) * Val(m_TextBox.Text) / Val(n_TextBox.Text))
-            pFDFreq_TextBox.Text = DisplaySingle(4, val2(outFreq_TextBox.Text) * Val(m_TextBox.Text) / Val(n_TextBox.Text))
-            vCOFreq_TextBox.Text = DisplaySingle(4, val2(outFreq_TextBox.Text) * Val(p_TextBox.Text) * Val(m_TextBox.Text))
+            refFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(outFreq_TextBox.Text) * Val(r_TextBox.Text) * Val(m_TextBox.Text) / Val(n_TextBox.Text))
+            pFDFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(outFreq_TextBox.Text) * Val(m_TextBox.Text) / Val(n_TextBox.Text))
+            vCOFreq_TextBox.Text = DisplaySingle(gDISP_PRECISION, val2(outFreq_TextBox.Text) * Val(p_TextBox.Text) * Val(m_TextBox.Text))
             gbModified = gbEnableModified
 
             Call cap(gbModified)
@@ -396,7 +396,7 @@ Partial Public Class mainForm
         Call Calculate(-1)
         If gbCalculateSuccess Then
             phaseMargin_TextBox.Text = CStr(gPMactual)
-            loopBW_TextBox.Text = DisplaySingle(4, gBWactual)
+            loopBW_TextBox.Text = DisplaySingle(gDISP_PRECISION, gBWactual)
         End If
     End Sub
 #End Region

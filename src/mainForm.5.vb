@@ -16,11 +16,11 @@ Partial Public Class mainForm
                 sC3 = Me.c3_ComboBox.Items.Item(Me.c3_ComboBox.SelectedIndex)
                 ' Corner frequency of the R3-C3 pole, 1/(2*pi*R3*C3). R3 = 1000 and C3 = 1e-9 give
                 ' about 159155.
-                Me.order3BW_TextBox.Text = DisplaySingle(4&, 1 / (2 * PI * val2(sR3) * val2(sC3)))
+                Me.order3BW_TextBox.Text = DisplaySingle(gDISP_PRECISION, 1 / (2 * PI * val2(sR3) * val2(sC3)))
                 ' Attenuation of the R3-C3 pole at the PFD frequency, as a positive dB figure:
                 ' 20*log10(sqrt((2*pi*f*R3*C3)^2 + 1)). With val2 giving f = 1e6, R3 = 1000 and C3
                 ' = 1e-9, the product is 6.283 and the result is about 16.07 dB.
-                Me.attenuation_TextBox.Text = DisplaySingle(4&, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(sR3) * val2(sC3)) ^ 2 + 1)))
+                Me.attenuation_TextBox.Text = DisplaySingle(gDISP_PRECISION, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(sR3) * val2(sC3)) ^ 2 + 1)))
             End If
         End If
 
@@ -36,12 +36,12 @@ Partial Public Class mainForm
             Me.r3_TextBox.BackColor = Color.Red
         Else
             If val2(Me.r3_TextBox.Text) <> 0 And val2(c3_TextBox.Text) <> 0 And val2(gamma_TextBox.Text) <> 0 And val2(t3Tot1_TextBox.Text) <> 0 Then
-                Me.order3BW_TextBox.Text = DisplaySingle(4&, 1 / (2 * PI * val2(Me.r3_TextBox.Text) * val2(Me.c3_TextBox.Text)))
-                Me.attenuation_TextBox.Text = DisplaySingle(4&, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(Me.r3_TextBox.Text) * val2(Me.c3_TextBox.Text)) ^ 2 + 1)))
+                Me.order3BW_TextBox.Text = DisplaySingle(gDISP_PRECISION, 1 / (2 * PI * val2(Me.r3_TextBox.Text) * val2(Me.c3_TextBox.Text)))
+                Me.attenuation_TextBox.Text = DisplaySingle(gDISP_PRECISION, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(Me.r3_TextBox.Text) * val2(Me.c3_TextBox.Text)) ^ 2 + 1)))
             End If
-            ' &H80000005 is the OLE system color for the window background, the same color
-            ' restored on Enter.
-            Me.r3_TextBox.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+            ' gTEXT_BACKGROUND is the OLE system color for the window background, the same
+            ' color restored on Enter.
+            Me.r3_TextBox.BackColor = System.Drawing.ColorTranslator.FromOle(gTEXT_BACKGROUND)
 
             gbModified = gbEnableModified
             cap((gbModified))
@@ -63,7 +63,7 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub r3_TextBox_Enter(sender As System.Object, e As System.EventArgs) Handles r3_TextBox.Enter
-        Me.r3_TextBox.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+        Me.r3_TextBox.BackColor = System.Drawing.ColorTranslator.FromOle(gTEXT_BACKGROUND)
     End Sub
 
     Private Sub r3Tol_TextBox_TextChanged(sender As System.Object, e As System.EventArgs) Handles r3Tol_TextBox.TextChanged
@@ -100,8 +100,8 @@ Partial Public Class mainForm
             If val2(Me.gamma_TextBox.Text) <> 0 And val2(Me.t3Tot1_TextBox.Text) <> 0 Then
                 sR3 = Me.r3_ComboBox.Items.Item(Me.r3_ComboBox.SelectedIndex)
                 sC3 = Me.c3_ComboBox.Items.Item(Me.c3_ComboBox.SelectedIndex)
-                Me.order3BW_TextBox.Text = DisplaySingle(4&, 1 / (2 * PI * val2(sR3) * val2(sC3)))
-                Me.attenuation_TextBox.Text = DisplaySingle(4&, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(sR3) * val2(sC3)) ^ 2 + 1)))
+                Me.order3BW_TextBox.Text = DisplaySingle(gDISP_PRECISION, 1 / (2 * PI * val2(sR3) * val2(sC3)))
+                Me.attenuation_TextBox.Text = DisplaySingle(gDISP_PRECISION, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(sR3) * val2(sC3)) ^ 2 + 1)))
             End If
         End If
 
@@ -115,10 +115,10 @@ Partial Public Class mainForm
                 Me.c3_TextBox.BackColor = Color.Red
             Else
                 If val2(Me.r3_TextBox.Text) <> 0 And val2(Me.c3_TextBox.Text) <> 0 And val2(Me.gamma_TextBox.Text) <> 0 And val2(Me.t3Tot1_TextBox.Text) <> 0 Then
-                    Me.order3BW_TextBox.Text = DisplaySingle(4&, 1 / (2 * PI * val2(Me.r3_TextBox.Text) * val2(Me.c3_TextBox.Text)))
-                    Me.attenuation_TextBox.Text = DisplaySingle(4&, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(Me.r3_TextBox.Text) * val2(Me.c3_TextBox.Text)) ^ 2 + 1)))
+                    Me.order3BW_TextBox.Text = DisplaySingle(gDISP_PRECISION, 1 / (2 * PI * val2(Me.r3_TextBox.Text) * val2(Me.c3_TextBox.Text)))
+                    Me.attenuation_TextBox.Text = DisplaySingle(gDISP_PRECISION, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(Me.r3_TextBox.Text) * val2(Me.c3_TextBox.Text)) ^ 2 + 1)))
                 End If
-                Me.c3_TextBox.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+                Me.c3_TextBox.BackColor = System.Drawing.ColorTranslator.FromOle(gTEXT_BACKGROUND)
 
                 gbModified = gbEnableModified
                 cap((gbModified))
@@ -139,7 +139,7 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub c3_TextBox_Enter(sender As System.Object, e As System.EventArgs) Handles c3_TextBox.Enter
-        Me.c3_TextBox.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+        Me.c3_TextBox.BackColor = System.Drawing.ColorTranslator.FromOle(gTEXT_BACKGROUND)
     End Sub
 
     Private Sub c3Tol_TextBox_TextChanged(sender As System.Object, e As System.EventArgs) Handles c3Tol_TextBox.TextChanged
@@ -266,9 +266,9 @@ Partial Public Class mainForm
             transC3 = Me.c3_ComboBox.Items.Item(Me.c3_ComboBox.SelectedIndex)
             ' Shows the phase margin and bandwidth that Calculate left in gPMactual and gBWactual.
             Me.phaseMargin_TextBox.Text = gPMactual
-            Me.loopBW_TextBox.Text = DisplaySingle(4, gBWactual)
-            Me.order3BW_TextBox.Text = DisplaySingle(4&, 1 / (2 * PI * val2(transRp) * val2(transC3)))
-            Me.attenuation_TextBox.Text = DisplaySingle(4&, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(transRp) * val2(transC3)) ^ 2 + 1)))
+            Me.loopBW_TextBox.Text = DisplaySingle(gDISP_PRECISION, gBWactual)
+            Me.order3BW_TextBox.Text = DisplaySingle(gDISP_PRECISION, 1 / (2 * PI * val2(transRp) * val2(transC3)))
+            Me.attenuation_TextBox.Text = DisplaySingle(gDISP_PRECISION, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(transRp) * val2(transC3)) ^ 2 + 1)))
 
         End If
 
@@ -338,11 +338,11 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub filterTransfer_Button_Click(sender As System.Object, e As System.EventArgs) Handles filterTransfer_Button.Click
-        Calculate(0)
+        Calculate(gGRAPH_FILTER_TRANSFER)
         If gbCalculateSuccess = True Then
-            functionCurveNo = 0
+            functionCurveNo = gGRAPH_FILTER_TRANSFER
             UnShowAllGraphs()
-            gGraphArrayShow(0) = True
+            gGraphArrayShow(gGRAPH_FILTER_TRANSFER) = True
             mSChart("log", "log", "dB", "Filter Transfer")
         End If
     End Sub
@@ -381,7 +381,7 @@ Partial Public Class mainForm
         ' by 180. -2.0944 rad (-120 deg) gives 60 deg.
         gPMactual = CSng(180 + 180 / PI * gmaCal)
 
-        MsgBox("Root is " & rootCal & vbCrLf & "f(root) = " & fmaCal & vbCrLf & "BWactual = " & gBWactual & " Khz" & vbCrLf & "PMactual = " & gPMactual & " deg", MsgBoxStyle.Information, "SELRAZO Loop Filter Simulator")
+        MsgBox("Root is " & rootCal & vbCrLf & "f(root) = " & fmaCal & vbCrLf & "BWactual = " & gBWactual & " Khz" & vbCrLf & "PMactual = " & gPMactual & " deg", MsgBoxStyle.Information, gstrDLG_TITLE)
     End Sub
 
     Private Sub exit_Button_Click(sender As System.Object, e As System.EventArgs) Handles exit_Button.Click
@@ -436,7 +436,7 @@ Partial Public Class mainForm
     ''' </summary>
     Public Sub HandleFileModified()
         If gbModified = True Then
-            If MsgBox("Transfer setting into CDCE72010 GUI?", vbYesNo, "SELRAZO Loop Filter Simulator") = vbYes Then
+            If MsgBox("Transfer setting into CDCE72010 GUI?", vbYesNo, gstrDLG_TITLE) = vbYes Then
                 gstrFullFileName = My.Application.Info.DirectoryPath & "\CDCE72010_init.tps"
                 SaveFile()
             End If
@@ -444,7 +444,7 @@ Partial Public Class mainForm
     End Sub
 
     Public Sub cap(gbModified As Boolean)
-        Me.Text = "CalteZa PLL Loop Filter Simulator"
+        Me.Text = gstrMAIN_TITLE
     End Sub
 
     ''' <summary>
@@ -460,7 +460,7 @@ Partial Public Class mainForm
     ''' </summary>
     Public Function ValidateTextParams(KeyAscii As Integer) As Long
         ValidateTextParams = KeyAscii
-        If InStr(1, "kMGTPmunpf", Chr(KeyAscii)) Then
+        If InStr(1, gPower3Symbols, Chr(KeyAscii)) Then
         ElseIf KeyAscii = 69 Or KeyAscii = 101 Then
         ElseIf KeyAscii = 45 Then
         ElseIf KeyAscii = 46 Then
