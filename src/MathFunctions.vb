@@ -264,7 +264,6 @@ hell:
         ' wantedP is now the decade with Ftheta <= 0 and xhigh the one above it with Ftheta >= 0,
         ' so the root lies between them.
         xlow = wantedP
-        xhigh = xhigh
         x_mid = xlow + (xhigh - xlow) / 2
 
         'main loop
@@ -325,7 +324,6 @@ hell:
         Loop Until Ftheta <= 0 And xlow >= 0
 
         xlow = wantedP
-        xhigh = xhigh
         x_mid = xlow + (xhigh - xlow) / 2
 
         'main loop
@@ -388,7 +386,6 @@ hell:
         ' the decade below it. The names follow the sign of the gain, not the order of the
         ' frequencies, and the bisection below relies on that.
         ylow = wp
-        yhigh = yhigh
         '---------------------------------
 
         '---------------------------------
@@ -454,7 +451,6 @@ hell:
         Loop Until Fmag <= 0 And ylow >= 0
 
         ylow = wp
-        yhigh = yhigh
 
         '---------------------------------
         'main loop
@@ -1047,8 +1043,6 @@ hell:
             Pm_ = 180.0# + 57.29577951308238 * theta
 
             'attenuation of the third pole at the PFD frequency
-            attenuation = (6.28318530717958 * val2(mainForm.pFDFreq_TextBox.Text) * val2(mainForm.r3_ComboBox.Items(R3_i)) * val2(mainForm.c3_ComboBox.Items(C3_i))) ^ 2 + 1
-            attenuation = 1 / Math.Sqrt((6.28318530717958 * val2(mainForm.pFDFreq_TextBox.Text) * val2(mainForm.r3_ComboBox.Items(R3_i)) * val2(mainForm.c3_ComboBox.Items(C3_i))) ^ 2 + 1)
             ' The third pole's attenuation at the PFD frequency in positive dB, 20·log10 √(1 + (2π
             ' f R3 C3)²). For example 10 MHz, 5 kΩ and 20 pF give about 16.1 dB.
             attenuation = -20 * mSChartFunctions.log10(1 / Math.Sqrt((6.28318530717958 * val2(mainForm.pFDFreq_TextBox.Text) * val2(mainForm.r3_ComboBox.Items(R3_i)) * val2(mainForm.c3_ComboBox.Items(C3_i))) ^ 2 + 1))

@@ -107,29 +107,29 @@ Partial Public Class mSChartForm
         mouseInteraction = False
         If (actualCurveSelected = True) Then
             If scaleX = "log" Then
-                mSChart.ChartAreas("ChartArea").CursorX.Position = (mSChartFunctions.log10(CDbl(gGraphArrayX(arrayIndex, graphIndex).ToString)))
+                mSChart.ChartAreas("ChartArea").CursorX.Position = mSChartFunctions.log10(gGraphArrayX(arrayIndex, graphIndex))
             Else
-                mSChart.ChartAreas("ChartArea").CursorX.Position = gGraphArrayX(arrayIndex, graphIndex).ToString
+                mSChart.ChartAreas("ChartArea").CursorX.Position = gGraphArrayX(arrayIndex, graphIndex)
             End If
 
             If scaleY = "log" Then
 
-                mSChart.ChartAreas("ChartArea").CursorY.Position = mSChartFunctions.log10(CDbl(gGraphArrayY(arrayIndex, graphIndex).ToString))
+                mSChart.ChartAreas("ChartArea").CursorY.Position = mSChartFunctions.log10(gGraphArrayY(arrayIndex, graphIndex))
             Else
-                mSChart.ChartAreas("ChartArea").CursorY.Position = gGraphArrayY(arrayIndex, graphIndex).ToString
+                mSChart.ChartAreas("ChartArea").CursorY.Position = gGraphArrayY(arrayIndex, graphIndex)
             End If
 
         Else
             If scaleX = "log" Then
-                mSChart.ChartAreas("ChartArea").CursorX.Position = (mSChartFunctions.log10(CDbl(gGraphArrayX_Prev(arrayIndex, graphIndex).ToString)))
+                mSChart.ChartAreas("ChartArea").CursorX.Position = mSChartFunctions.log10(gGraphArrayX_Prev(arrayIndex, graphIndex))
             Else
-                mSChart.ChartAreas("ChartArea").CursorX.Position = gGraphArrayX_Prev(arrayIndex, graphIndex).ToString
+                mSChart.ChartAreas("ChartArea").CursorX.Position = gGraphArrayX_Prev(arrayIndex, graphIndex)
             End If
 
             If scaleY = "log" Then
-                mSChart.ChartAreas("ChartArea").CursorY.Position = mSChartFunctions.log10(CDbl(gGraphArrayY_Prev(arrayIndex, graphIndex).ToString))
+                mSChart.ChartAreas("ChartArea").CursorY.Position = mSChartFunctions.log10(gGraphArrayY_Prev(arrayIndex, graphIndex))
             Else
-                mSChart.ChartAreas("ChartArea").CursorY.Position = gGraphArrayY_Prev(arrayIndex, graphIndex).ToString
+                mSChart.ChartAreas("ChartArea").CursorY.Position = gGraphArrayY_Prev(arrayIndex, graphIndex)
 
             End If
         End If
@@ -229,9 +229,8 @@ Partial Public Class mSChartForm
                     cursorString = actual_Label6.Text
             End Select
 
-            Dim curveName As String = cursorString
             ' A label text not listed here leaves functionCurveNo as it was.
-            Select Case curveName
+            Select Case cursorString
                 Case "Filter Transfer"
                     functionCurveNo = 0
                 Case "PLL Closed Loop Response"

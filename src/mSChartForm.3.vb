@@ -9,7 +9,6 @@ Partial Public Class mSChartForm
         Dim myLabelIndex As Integer
         Dim seriesIndex As Integer = -1
         Dim actualORprevious As Boolean
-        Dim label As String
         If myCheckBox.Name <> "" And myCheckBox IsNot Nothing Then
 
             actualORprevious = myCheckBox.Name.Substring(0, 1).Equals("a")    ' if TRUE than is a actual curve - if false then is a previous curve
@@ -42,11 +41,9 @@ Partial Public Class mSChartForm
                     myLabelText = actual_Label6.Text
             End Select
 
-            label = myLabelText
-
             ' Titles must match the label texts exactly, including case. Current curves use series
             ' 0 to 9; the stored background copy of each uses the same index plus 10.
-            Select Case label
+            Select Case myLabelText
 
                 Case "Filter Transfer"
                     seriesIndex = 0
@@ -413,10 +410,8 @@ Partial Public Class mSChartForm
     Private Sub releaseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles releaseButton.Click
         Dim myLabelText As String = actual_Label1.Text
         Dim myLabelIndex As Integer = -1
-        Dim label As String
-        label = myLabelText
 
-        Select Case label
+        Select Case myLabelText
             Case "Filter Transfer"
                 myLabelIndex = 0
             Case "PLL Closed Loop Response"
@@ -522,12 +517,10 @@ Partial Public Class mSChartForm
     Private Sub saveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveButton.Click
         Dim myLabelText As String = actual_Label1.Text
         Dim myLabelIndex As Integer = -1
-        Dim label As String
-        label = myLabelText
         Dim i As Long
         Dim j As Integer
 
-        Select Case label
+        Select Case myLabelText
             Case "Filter Transfer"
                 myLabelIndex = 0
             Case "PLL Closed Loop Response"
@@ -577,7 +570,7 @@ Partial Public Class mSChartForm
         ' actual_Label1 text, so only windows of the same curve type receive the background.
         For j = 0 To 19
             If myCharts(j) IsNot Nothing Then
-                Dim myMatch As Boolean = (label = myCharts(j).actual_Label1.Text)
+                Dim myMatch As Boolean = (myLabelText = myCharts(j).actual_Label1.Text)
                 If myMatch Then
 
                     ' The points are cleared first so a second save replaces the old background
@@ -640,10 +633,8 @@ Partial Public Class mSChartForm
 
         Dim myLabelText As String = actual_Label1.Text
         Dim myLabelIndex As Integer = -1
-        Dim label As String
-        label = myLabelText
 
-        Select Case label
+        Select Case myLabelText
             Case "Filter Transfer"
                 myLabelIndex = 0
             Case "PLL Closed Loop Response"

@@ -53,19 +53,15 @@ Partial Public Class mainForm
             ' Fields are written only when Calculate reports success; otherwise they keep whatever
             ' text they had.
             If gbCalculateSuccess = True Then
-                'storing graph data
-                Dim strRTemp As String = val2(r3_TextBox.Text)
-                Dim strCTemp As String = val2(c3_TextBox.Text)
-
                 'set to findings
                 phaseMargin_TextBox.Text = gPMactual
                 loopBW_TextBox.Text = DisplaySingle(gDISP_PRECISION, gBWactual)
                 ' Corner frequency of the R3/C3 pole, 1/(2πRC); R of 1000 and C of 1e-9 give about
                 ' 159155.
-                order3BW_TextBox.Text = DisplaySingle(gDISP_PRECISION, 1 / (2 * Math.PI * val2(strRTemp) * val2(strCTemp)))
+                order3BW_TextBox.Text = DisplaySingle(gDISP_PRECISION, 1 / (2 * Math.PI * val2(r3_TextBox.Text) * val2(c3_TextBox.Text)))
                 ' Attenuation in dB of the R3/C3 pole at the PFD frequency, given as a positive
                 ' number; when 2·π·f·R·C is 1 the gain is 1/√2 and this shows about 3.01.
-                attenuation_TextBox.Text = DisplaySingle(gDISP_PRECISION, -20 * log10(1 / Math.Sqrt((2 * Math.PI * val2(pFDFreq_TextBox.Text) * val2(strRTemp) * val2(strCTemp)) ^ 2 + 1)))
+                attenuation_TextBox.Text = DisplaySingle(gDISP_PRECISION, -20 * log10(1 / Math.Sqrt((2 * Math.PI * val2(pFDFreq_TextBox.Text) * val2(r3_TextBox.Text) * val2(c3_TextBox.Text)) ^ 2 + 1)))
             End If
         Else
             MessageBox.Show("INI File could not be loaded properly.")

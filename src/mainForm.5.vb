@@ -26,7 +26,7 @@ Partial Public Class mainForm
 
         ' The form is marked changed even when nothing was recomputed above.
         gbModified = gbEnableModified
-        cap((gbModified))
+        cap(gbModified)
     End Sub
 
     Private Sub r3_TextBox_TextChanged(sender As System.Object, e As System.EventArgs) Handles r3_TextBox.TextChanged
@@ -44,7 +44,7 @@ Partial Public Class mainForm
             Me.r3_TextBox.BackColor = System.Drawing.ColorTranslator.FromOle(gTEXT_BACKGROUND)
 
             gbModified = gbEnableModified
-            cap((gbModified))
+            cap(gbModified)
         End If
     End Sub
 
@@ -54,7 +54,7 @@ Partial Public Class mainForm
         KeyAscii = Asc(e.KeyChar)
         ' ValidateTextParams returns 0 for a rejected key. Handled then discards the key so it
         ' never reaches the box.
-        KeyAscii = CShort(ValidateTextParams((KeyAscii)))
+        KeyAscii = ValidateTextParams(KeyAscii)
         e.KeyChar = Chr(KeyAscii)
 
         If (KeyAscii = 0) Then
@@ -68,7 +68,7 @@ Partial Public Class mainForm
 
     Private Sub r3Tol_TextBox_TextChanged(sender As System.Object, e As System.EventArgs) Handles r3Tol_TextBox.TextChanged
         gbModified = gbEnableModified
-        cap((gbModified))
+        cap(gbModified)
 
         ' Clamps to -100..100. Assigning Text raises TextChanged again, but the new value is in
         ' range, so the second pass changes nothing.
@@ -84,7 +84,7 @@ Partial Public Class mainForm
         Dim KeyAscii As Short
 
         KeyAscii = Asc(e.KeyChar)
-        KeyAscii = CShort(ValidateTextPercent(KeyAscii))
+        KeyAscii = ValidateTextPercent(KeyAscii)
         e.KeyChar = Chr(KeyAscii)
 
         If (KeyAscii = 0) Then
@@ -106,7 +106,7 @@ Partial Public Class mainForm
         End If
 
         gbModified = gbEnableModified
-        cap((gbModified))
+        cap(gbModified)
     End Sub
 
     Private Sub c3_TextBox_TextChanged(sender As System.Object, e As System.EventArgs) Handles c3_TextBox.TextChanged
@@ -121,7 +121,7 @@ Partial Public Class mainForm
                 Me.c3_TextBox.BackColor = System.Drawing.ColorTranslator.FromOle(gTEXT_BACKGROUND)
 
                 gbModified = gbEnableModified
-                cap((gbModified))
+                cap(gbModified)
             End If
         End With
     End Sub
@@ -130,7 +130,7 @@ Partial Public Class mainForm
         Dim KeyAscii As Short
 
         KeyAscii = Asc(e.KeyChar)
-        KeyAscii = CShort(ValidateTextParams(KeyAscii))
+        KeyAscii = ValidateTextParams(KeyAscii)
         e.KeyChar = Chr(KeyAscii)
 
         If (KeyAscii = 0) Then
@@ -144,7 +144,7 @@ Partial Public Class mainForm
 
     Private Sub c3Tol_TextBox_TextChanged(sender As System.Object, e As System.EventArgs) Handles c3Tol_TextBox.TextChanged
         gbModified = gbEnableModified
-        cap((gbModified))
+        cap(gbModified)
 
         If Val(Me.c3Tol_TextBox.Text) > 100 Then
             Me.c3Tol_TextBox.Text = 100
@@ -158,7 +158,7 @@ Partial Public Class mainForm
         Dim KeyAscii As Short
 
         KeyAscii = Asc(e.KeyChar)
-        KeyAscii = CShort(ValidateTextPercent(KeyAscii))
+        KeyAscii = ValidateTextPercent(KeyAscii)
         e.KeyChar = Chr(KeyAscii)
 
         If (KeyAscii = 0) Then
@@ -199,11 +199,11 @@ Partial Public Class mainForm
                     r3 = adjustResistorToStandardValue(r3)
 
                 End If
-                c1_TextBox.Text = DisplaySingle(2&, c1)
-                c2_TextBox.Text = DisplaySingle(2&, c2)
-                c3_TextBox.Text = DisplaySingle(2&, c3)
-                r2_TextBox.Text = DisplaySingle(2&, r2)
-                r3_TextBox.Text = DisplaySingle(2&, r3)
+                c1_TextBox.Text = DisplaySingle(2, c1)
+                c2_TextBox.Text = DisplaySingle(2, c2)
+                c3_TextBox.Text = DisplaySingle(2, c3)
+                r2_TextBox.Text = DisplaySingle(2, r2)
+                r3_TextBox.Text = DisplaySingle(2, r3)
                 ' These indexes are set after the text boxes, so their SelectedIndexChanged
                 ' handlers run last. When an index actually changes, the bandwidth and attenuation
                 ' shown come from the combo items, not from the text boxes.
@@ -273,7 +273,7 @@ Partial Public Class mainForm
         End If
 
         gbModified = gbEnableModified
-        cap((gbModified))
+        cap(gbModified)
     End Sub
 
     Private Sub closedLoop_Button_Click(sender As System.Object, e As System.EventArgs) Handles closedLoop_Button.Click
@@ -391,7 +391,7 @@ Partial Public Class mainForm
 
     'TextCTol KeyPress
     Private Sub TextCTol_KeyPress(ByRef KeyAscii As Short)
-        KeyAscii = CShort(ValidateTextPercent(KeyAscii))
+        KeyAscii = ValidateTextPercent(KeyAscii)
     End Sub
 
     ''' <summary>

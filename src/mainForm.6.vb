@@ -6,7 +6,7 @@ Partial Public Class mainForm
     Public Function ValidateAll() As Boolean
         ' The selected item is read by index, so a choice must already be made: an index of -1
         ' throws instead of failing validation.
-        Dim current_cp_string As String : current_cp_string = CType(currentCP_ComboBox.Items(currentCP_ComboBox.SelectedIndex), String)
+        Dim current_cp_string As String = CType(currentCP_ComboBox.Items(currentCP_ComboBox.SelectedIndex), String)
 
         Dim ErrorMsg As String = ""
 
@@ -57,7 +57,7 @@ Partial Public Class mainForm
     End Function
 
     Public Function ValidateNotRCs() As Boolean
-        Dim current_cp_string As String : current_cp_string = CType(currentCP_ComboBox.Items(currentCP_ComboBox.SelectedIndex), String)
+        Dim current_cp_string As String = CType(currentCP_ComboBox.Items(currentCP_ComboBox.SelectedIndex), String)
 
         Dim ErrorMsg As String = ""
 

@@ -58,8 +58,6 @@ Public Class saveINICurveForm
     ''' </summary>
     Private Sub save_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles save_Button.Click
         Dim inc As Single = (Val(Me.pointsCurve_TextBox.Text) / Val(Me.pointsSave_TextBox.Text))
-        Dim markX(Val(Me.pointsSave_TextBox.Text)) As Single
-        Dim markY(Val(Me.pointsSave_TextBox.Text)) As Single
 
         thirdGraph_X.Clear()
         thirdGraph_Y.Clear()
