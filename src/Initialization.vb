@@ -14,11 +14,11 @@ Module Initialization
     ''' Holds the eight values from 1.1M to 2.2M filled in InitNotations; the bound 0 To 7 must
     ''' match them.
     ''' </summary>
-    Public biggerValues_R(0 To 7) As Decimal ' bigger thhan 100k
+    Public biggerValues_R(0 To 7) As Decimal ' bigger than 100k
     ''' <summary>
     ''' The same 96-step series as standardValues_R divided by ten, from 1 up to 9.76.
     ''' </summary>
-    Public smallerValues_R(0 To 95) As Decimal ' smaler thhan 100
+    Public smallerValues_R(0 To 95) As Decimal ' smaller than 100
 
     Public Const gstrMAIN_TITLE As String = "CalteZa PLL Loop Filter Simulator" 'put the name on the form caption
     Public Const gstrDLG_TITLE As String = "SELRAZO Loop Filter Simulator" 'put the name on the dialog box caption
@@ -38,7 +38,7 @@ Module Initialization
     ''' </summary>
     Public Const gMAX_GI_INDEX As Integer = 1999
 
-    Public gstrFullFileName As String 'the name of the .filB file opened for edit
+    Public gstrFullFileName As String 'the name of the .tps file opened for edit
     Public gFStart As Single, gFStop As Single 'start and stop frequencies
     Public gbModified As Boolean, gbEnableModified As Boolean
     Public gbCalculateSuccess As Boolean

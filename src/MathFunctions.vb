@@ -4,7 +4,7 @@
 ''' </summary>
 Module MathFunctions
 
-    'Global avriables
+    'Global variables
     Public gAo As Single
 
     '-------------------------------------------------------------------------------------------------------------------
@@ -1132,9 +1132,9 @@ hell:
 
     End Sub
 
-    '<summery>
-    ' an obselete capacitor value adjustment function that is still in use
-    '<summery>
+    ''' <summary>
+    ''' An obsolete capacitor value adjustment function that is still in use.
+    ''' </summary>
     Public Function adjustCapacitorToStandardValue(ByVal capacitorValue As Single) As Single
 
         ' standardValues_C needs 133 ascending entries. The nearest entry wins, a tie goes to the
@@ -1170,9 +1170,9 @@ hell:
 
     End Function
 
-    '<summery>
-    ' an obselete resistor value adjustment function that is still in use
-    '<summery>
+    ''' <summary>
+    ''' An obsolete resistor value adjustment function that is still in use.
+    ''' </summary>
     Public Function adjustResistorToStandardValue(ByVal resistorValue As Single) As Single
         ' Three ascending tables are used. smallerValues_R covers values up to
         ' standardValues_R(0). The mantissa table standardValues_R, scaled by powers of ten,
