@@ -43,16 +43,16 @@ Module Initialization
     Public gbModified As Boolean, gbEnableModified As Boolean
     Public gbCalculateSuccess As Boolean
 
-    Public gGraphArrayX_Heading(0 To 9) As String 'array of timing diagrams X axis heading
-    Public gGraphArrayY_Heading(0 To 9) As String 'array of timing diagrams Y axis heading
+    Public gGraphArrayX_Heading(0 To 9) As String 'array of graph X axis heading
+    Public gGraphArrayY_Heading(0 To 9) As String 'array of graph Y axis heading
     ''' <summary>
     ''' First index is the point, second the trace. The 10 traces line up with the headings, show
     ''' flags and colours at the same index.
     ''' </summary>
-    Public gGraphArrayX(0 To gMAX_GI_INDEX, 0 To 9) As Single 'array of timing diagram X values x = 0..gGraphArrayMaxIndex -1; c =  0..gGraphArrayMaxSignalIndex - 1
-    Public gGraphArrayY(0 To gMAX_GI_INDEX, 0 To 9) As Single 'array of timing diagram Y values
-    Public gGraphArrayX_Prev(0 To gMAX_GI_INDEX, 0 To 9) As Single 'array of timing diagrams X axis Prev
-    Public gGraphArrayY_Prev(0 To gMAX_GI_INDEX, 0 To 9) As Single 'array of timing diagrams Y axis Prev
+    Public gGraphArrayX(0 To gMAX_GI_INDEX, 0 To 9) As Single 'array of graph X values x = 0..gGraphArrayMaxIndex -1; c =  0..gGraphArrayMaxSignalIndex - 1
+    Public gGraphArrayY(0 To gMAX_GI_INDEX, 0 To 9) As Single 'array of graph Y values
+    Public gGraphArrayX_Prev(0 To gMAX_GI_INDEX, 0 To 9) As Single 'array of graph X axis Prev
+    Public gGraphArrayY_Prev(0 To gMAX_GI_INDEX, 0 To 9) As Single 'array of graph Y axis Prev
 
     Public thirdGraph_length As Single
     Public thirdGraph_X As New List(Of Single)

@@ -222,7 +222,7 @@ Partial Public Class mainForm
     End Sub
 
     Private Sub externalLoop_CheckBox_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles externalLoop_CheckBox.CheckedChanged
-        Dim transC3, transRp As String
+        Dim sC3, sR3 As String
         Dim sEditBackColor As System.Drawing.Color
 
         If (Me.externalLoop_CheckBox.CheckState = CheckState.Checked) Then
@@ -262,13 +262,13 @@ Partial Public Class mainForm
         End If
 
         If gbCalculateSuccess = True Then
-            transRp = Me.r3_ComboBox.Items.Item(Me.r3_ComboBox.SelectedIndex)
-            transC3 = Me.c3_ComboBox.Items.Item(Me.c3_ComboBox.SelectedIndex)
+            sR3 = Me.r3_ComboBox.Items.Item(Me.r3_ComboBox.SelectedIndex)
+            sC3 = Me.c3_ComboBox.Items.Item(Me.c3_ComboBox.SelectedIndex)
             ' Shows the phase margin and bandwidth that Calculate left in gPMactual and gBWactual.
             Me.phaseMargin_TextBox.Text = gPMactual
             Me.loopBW_TextBox.Text = DisplaySingle(gDISP_PRECISION, gBWactual)
-            Me.order3BW_TextBox.Text = DisplaySingle(gDISP_PRECISION, 1 / (2 * PI * val2(transRp) * val2(transC3)))
-            Me.attenuation_TextBox.Text = DisplaySingle(gDISP_PRECISION, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(transRp) * val2(transC3)) ^ 2 + 1)))
+            Me.order3BW_TextBox.Text = DisplaySingle(gDISP_PRECISION, 1 / (2 * PI * val2(sR3) * val2(sC3)))
+            Me.attenuation_TextBox.Text = DisplaySingle(gDISP_PRECISION, -20 * log10(1 / Sqrt((2 * PI * val2(Me.pFDFreq_TextBox.Text) * val2(sR3) * val2(sC3)) ^ 2 + 1)))
 
         End If
 
@@ -368,18 +368,18 @@ Partial Public Class mainForm
 
     Private Sub root_Button_Click(sender As System.Object, e As System.EventArgs) Handles root_Button.Click
         Dim rootCal As Single
-        Dim gmaCal As Single
+        Dim thetaCal As Single
         Dim fmaCal As Single
 
         rootCal = FindRoot2()
-        fmaCal = Func_T(rootCal, gmaCal)
+        fmaCal = Func_T(rootCal, thetaCal)
 
         ' The root is an angular frequency, so dividing by 2*pi gives the bandwidth. A root of
         ' 6283.2 gives 1000.
         gBWactual = CSng(rootCal / (2 * PI))
-        ' The gmaCal value that Func_T leaves is taken as radians, converted to degrees and offset
+        ' The thetaCal value that Func_T leaves is taken as radians, converted to degrees and offset
         ' by 180. -2.0944 rad (-120 deg) gives 60 deg.
-        gPMactual = CSng(180 + 180 / PI * gmaCal)
+        gPMactual = CSng(180 + 180 / PI * thetaCal)
 
         MsgBox("Root is " & rootCal & vbCrLf & "f(root) = " & fmaCal & vbCrLf & "BWactual = " & gBWactual & " Khz" & vbCrLf & "PMactual = " & gPMactual & " deg", MsgBoxStyle.Information, gstrDLG_TITLE)
     End Sub
